@@ -1,0 +1,4 @@
+Partial Class RaceResults
+    Inherits System.Windows.Forms.Form
+
+End Class
