@@ -148,7 +148,7 @@ Partial Public Class RaceResults
                     And (RaceResultsRow.BirdClock >= RaceResultsRow.ClockMid _
                     And RaceResultsRow.BirdClock < RaceResultsRow.ClockEnd)
 
-            Dim BLRace_SortedByVelocity As OrderedEnumerableRowCollection(Of DataSet1.RaceResultsRow) = Nothing
+            Dim BLRace_SortedByVelocity As EnumerableRowCollection(Of DataSet1.RaceResultsRow) = Nothing
             ' With IncludeJuniors off, only rows whose Variation is "SB" are ranked.
             If Settings1.Default.IncludeJuniors = True Then
                 BLRace_SortedByVelocity = From RaceResultsRow In BLRace _
@@ -272,7 +272,7 @@ Partial Public Class RaceResults
                     And (RaceResultsRow.BirdClock >= RaceResultsRow.ClockMid _
                     And RaceResultsRow.BirdClock < RaceResultsRow.ClockEnd)
 
-            Dim BLRace_SortedByVelocity As OrderedEnumerableRowCollection(Of DataSet1.RaceResultsRow) = Nothing
+            Dim BLRace_SortedByVelocity As EnumerableRowCollection(Of DataSet1.RaceResultsRow) = Nothing
             If Settings1.Default.IncludeJuniors = True Then
                 BLRace_SortedByVelocity = From RaceResultsRow In BLRace _
                       Order By RaceResultsRow.Velocity Descending _
@@ -347,7 +347,7 @@ Partial Public Class RaceResults
 
             Dim BoardResultWithNoBoard2 = From NoBoard In DataSet1.TempRaceResultsNoBoard _
                 Where NoBoard.BirdClock IsNot Nothing _
-                 And (PlacesToDisplay = 0 Or NoBoard.Position <= PlacesToDisplay)
+                 And (PlacesToDisplay = 0 Or NoBoard.Position > PlacesToDisplay)
 
             ' Separator row whose LoftName and Club together read "LOFTS NOT MAKING THE BOARD". It
             ' has Position 0, and its velocity, distance and clock fields are never assigned. Its
@@ -455,7 +455,7 @@ Partial Public Class RaceResults
             DataSet1.TempRaceResults.Clear()
             DataSet1.TempRaceResultsNoBoard.Clear()
 
-            Dim FedRace_sortedByVelocity As OrderedEnumerableRowCollection(Of DataSet1.RaceResultsRow) = Nothing
+            Dim FedRace_sortedByVelocity As EnumerableRowCollection(Of DataSet1.RaceResultsRow) = Nothing
             If Settings1.Default.IncludeJuniors = True Then
                 ' Same clock window as the union ranking, but Distance must be above 0 and Year
                 ' "2009" rows are left out.
@@ -566,7 +566,7 @@ Partial Public Class RaceResults
             DataSet1.TempRaceResultsNoBoard.Clear()
 
 
-            Dim FedRace_sortedByVelocity As OrderedEnumerableRowCollection(Of DataSet1.RaceResultsRow) = Nothing
+            Dim FedRace_sortedByVelocity As EnumerableRowCollection(Of DataSet1.RaceResultsRow) = Nothing
             If Settings1.Default.IncludeJuniors = True Then
                 FedRace_sortedByVelocity = From RaceResultsRow In DataSet1.RaceResults _
               Where RaceResultsRow.RaceName = Me.RaceNameListBox.Text _
@@ -652,7 +652,7 @@ Partial Public Class RaceResults
 
             Dim BoardResultWithNoBoard2 = From NoBoard In DataSet1.TempRaceResultsNoBoard _
                 Where NoBoard.BirdClock IsNot Nothing _
-                 And (PlacesToDisplay = 0 Or NoBoard.Position <= PlacesToDisplay)
+                 And (PlacesToDisplay = 0 Or NoBoard.Position > PlacesToDisplay)
 
             Dim TitleRow As DataSet1.TempRaceResultsRow = DataSet1.TempRaceResults.NewTempRaceResultsRow
             TitleRow.RaceName = ""
@@ -915,7 +915,7 @@ Partial Public Class RaceResults
 
             Dim BoardResultWithNoBoard2 = From NoBoard In DataSet1.TempRaceResultsNoBoard _
                 Where NoBoard.BirdClock IsNot Nothing _
-                 And (PlacesToDisplay = 0 Or NoBoard.Position <= PlacesToDisplay)
+                 And (PlacesToDisplay = 0 Or NoBoard.Position > PlacesToDisplay)
 
             Dim TitleRow As DataSet1.TempRaceResultsRow = DataSet1.TempRaceResults.NewTempRaceResultsRow
             TitleRow.RaceName = ""
@@ -1016,7 +1016,7 @@ Partial Public Class RaceResults
 
             ' This section does not clear either temp table and relies on the clear at the top. It
             ' ranks by LeagueVelocity, not Velocity.
-            Dim CombineRace_SortedByVelocity As OrderedEnumerableRowCollection(Of DataSet1.RaceResultsRow) = Nothing
+            Dim CombineRace_SortedByVelocity As EnumerableRowCollection(Of DataSet1.RaceResultsRow) = Nothing
             If Settings1.Default.IncludeJuniors = True Then
                 CombineRace_SortedByVelocity = From RaceResultsRow In DataSet1.RaceResults _
               Where RaceResultsRow.RaceName = Me.RaceNameListBox.Text _
@@ -1829,7 +1829,7 @@ Partial Public Class RaceResults
                   And RaceResultsRow.Velocity > 0 _
                   And RaceResultsRow.Distance > 0 _
                   And RaceResultsRow.BirdClock IsNot Nothing
-            Dim BLRace_SortedByVelocity As OrderedEnumerableRowCollection(Of DataSet1.RaceResultsRow) = Nothing
+            Dim BLRace_SortedByVelocity As EnumerableRowCollection(Of DataSet1.RaceResultsRow) = Nothing
             If Settings1.Default.IncludeJuniors = True Then
                 BLRace_SortedByVelocity = From RaceResultsRow In BLRace _
                 Order By RaceResultsRow.Velocity Descending _

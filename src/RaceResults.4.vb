@@ -123,7 +123,7 @@ Partial Public Class RaceResults
     End Sub
 
     Private Sub OrganisationComboBox_DropDownClosed(ByVal sender As System.Object, _
-    ByVal e As System.EventArgs) Handles OrganisationComboBox.DropDownClosed
+    ByVal e As System.EventArgs) Handles OrganisationComboBox.DropDownClosed, OrganisationComboBox.TextChanged
         ' Closing the list with nothing selected leaves the name box visibility as it was.
         If OrganisationComboBox.Text = vbNullString Then
             Exit Sub

@@ -72,6 +72,7 @@ Partial Public Class RaceResults
     Friend WithEvents MembersTableAdapter As VelriRel.DataSet1TableAdapters.MembersTableAdapter
     Friend WithEvents TruckRaceNameListBox As System.Windows.Forms.ListBox
     Friend WithEvents TruckRaceProgramBindingSource As System.Windows.Forms.BindingSource
+    Friend WithEvents TruckRaceProgramTableAdapter As VelriRel.DataSet1TableAdapters.TruckRaceProgramTableAdapter
     Friend WithEvents HiddenTruckRaceNameTextBox As System.Windows.Forms.TextBox
     Friend WithEvents HiddenTruckCategoryTextBox As System.Windows.Forms.TextBox
     Friend WithEvents HiddenTruckRace1TextBox As System.Windows.Forms.TextBox

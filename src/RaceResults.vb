@@ -15,6 +15,7 @@ Partial Public Class RaceResults
         Me.ClubsTableAdapter.Fill(Me.DataSet1.Clubs)
         Me.UnionInfoTableAdapter.Fill(Me.DataSet1.UnionInfo)
         Me.RaceProgramTableAdapter.Fill(Me.DataSet1.RaceProgram)
+        Me.TruckRaceProgramTableAdapter.Fill(Me.DataSet1.TruckRaceProgram)
         Me.FormBorderStyle = Windows.Forms.FormBorderStyle.None
         Me.Location = New Point(0, 0)
 
@@ -33,6 +34,38 @@ Partial Public Class RaceResults
         GroupBox5.Visible = False
         GroupBox7.Visible = False
 
+    End Sub
+
+    Private Sub RadioButton1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton1.CheckedChanged
+        If Me.RadioButton1.Checked = True Then
+            Me.GroupBox1.Visible = True
+            Me.GroupBox6.Visible = False
+            Me.GroupBox4.Visible = True
+            Me.GroupBox2.Visible = True
+            Me.GroupBox5.Visible = True
+            Me.GroupBox7.Visible = True
+        End If
+    End Sub
+
+    Private Sub RadioButton2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton2.CheckedChanged
+        If Me.RadioButton2.Checked = True Then
+            Me.GroupBox6.Visible = True
+            Me.GroupBox1.Visible = False
+            Me.GroupBox4.Visible = True
+            Me.GroupBox2.Visible = True
+            Me.GroupBox5.Visible = True
+            Me.GroupBox7.Visible = True
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' "Do'nt Use Schemes" empties the scheme list, so no scheme chosen earlier goes into the
+    ''' report heading.
+    ''' </summary>
+    Private Sub RadioButton3_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles RadioButton3.CheckedChanged
+        If Me.RadioButton3.Checked = True Then
+            Me.SchemeComboBox.Items.Clear()
+        End If
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
