@@ -43,7 +43,8 @@ Friend Module Harness
             {"RaceName", "Kimberley"}, {"MemberNo", loft}, {"LoftName", loft}, {"RingNo", loft & "-" & velocity},
             {"Year", "2024"}, {"Club", club}, {"Fed", If(club = "Doves", "South Fed", "North Fed")},
             {"Combine1", If(club = "Doves", "Section B", "Section A")}, {"Velocity", velocity}, {"Distance", 400},
-            {"Variation", "SB"}, {"ClubPools", "CP"}, {"FedPools", "FP"}, {"Special1", 0}, {"Special2", 0},
+            {"Variation", "SB"}, {"ReleaseDT", "2024-05-04 07:00:00"}, {"ClockStartDT", "2024-05-04 05:00:00"},
+            {"ClockStopDT", "2024-05-04 20:00:00"}, {"BirdClockDT", "2024-05-04 11:00:00"}, {"DarkHours", "2024-05-04 00:00:00"}, {"ClubPools", "CP"}, {"FedPools", "FP"}, {"Special1", 0}, {"Special2", 0},
             {"Special3", 0}, {"Special4", 0}, {"ClubSpecial", 0}, {"Scheme", "5 Bird Sc"},
             {"BirdClock", "2024-05-04 11:00:00"}, {"ClockMid", "2024-05-04 06:00:00"}, {"ClockEnd", "2024-05-05 06:00:00"},
             {"LeagueVelocity", velocity}, {"UnionName", "Highveld Union"}, {"ClubName", club}, {"DateComp", "2024-05-04"}}
@@ -89,7 +90,11 @@ Friend Module Harness
         form.RadioButton1.Checked = True
         form.RaceNameListBox.SelectedIndex = form.RaceNameListBox.FindStringExact(race)
         level.Checked = True
-        If organisation IsNot Nothing Then form.OrganisationComboBox.SelectedItem = organisation
+        If organisation IsNot Nothing Then
+            form.OrganisationComboBox.DroppedDown = True
+            form.OrganisationComboBox.SelectedItem = organisation
+            form.OrganisationComboBox.DroppedDown = False
+        End If
         Return form
     End Function
 
