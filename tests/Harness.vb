@@ -72,8 +72,8 @@ Friend Module Harness
         Insert(db, "Combines", "CombineName", "Section A")
         Insert(db, "Combines", "CombineName", "Section B")
         Insert(db, "Members", "MemberNo", "1", "LoftName", "Smith")
-        Insert(db, "Participants", "RaceName", "Kimberley", "Club", "Eagles", "ClubName", "Eagles", "Fed", "Eagles", "Combine1", "Eagles", "Year", "2024", "Members", 3, "Birds", 20)
-        Insert(db, "Participants", "RaceName", "Kimberley", "Club", "Hawks", "ClubName", "Hawks", "Fed", "Hawks", "Combine1", "Hawks", "Year", "2024", "Members", 0, "Birds", 10)
+        Insert(db, "Participants", "RaceName", "Kimberley", "Club", "Eagles", "ClubName", "Eagles", "UnionName", "North Fed", "Fed", "Eagles", "Combine1", "Eagles", "Year", "2024", "Members", 3, "Birds", 20)
+        Insert(db, "Participants", "RaceName", "Kimberley", "Club", "Hawks", "ClubName", "Hawks", "UnionName", "North Fed", "Fed", "Hawks", "Combine1", "Hawks", "Year", "2024", "Members", 0, "Birds", 10)
         Return db
     End Function
 
