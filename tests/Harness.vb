@@ -90,13 +90,16 @@ Friend Module Harness
         form.RadioButton1.Checked = True
         form.RaceNameListBox.SelectedIndex = form.RaceNameListBox.FindStringExact(race)
         level.Checked = True
-        If organisation IsNot Nothing Then
-            form.OrganisationComboBox.DroppedDown = True
-            form.OrganisationComboBox.SelectedItem = organisation
-            form.OrganisationComboBox.DroppedDown = False
-        End If
+        If organisation IsNot Nothing Then Choose(form, organisation)
         Return form
     End Function
+
+    ''' <summary>Picks the organisation from its list as a user does, opening and closing the list.</summary>
+    Sub Choose(form As RaceResults, organisation As String)
+        form.OrganisationComboBox.DroppedDown = True
+        form.OrganisationComboBox.SelectedItem = organisation
+        form.OrganisationComboBox.DroppedDown = False
+    End Sub
 
     ''' <summary>Runs the action and closes the message box it opens; returns its text, or Nothing.</summary>
     Function Answer(action As Action) As String

@@ -5,9 +5,7 @@ Public Class TruckTests
         Dim form = CType(level.FindForm(), RaceResults)
         form.RadioButton2.Checked = True
         level.Checked = True
-        form.OrganisationComboBox.DroppedDown = True
-        form.OrganisationComboBox.SelectedItem = organisation
-        form.OrganisationComboBox.DroppedDown = False
+        Choose(form, organisation)
         Return form
     End Function
 
