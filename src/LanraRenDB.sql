@@ -105,3 +105,24 @@ CREATE TABLE [RaceResults] (
     [ClubName] TEXT,
     [DateComp] DATETIME
 );
+
+CREATE TABLE [SanpoData] (
+    [RECID] TEXT,
+    [POSC] TEXT,
+    [POSO] TEXT,
+    [POSD] TEXT,
+    [LOFTNO] TEXT,
+    [NAME] TEXT,
+    [CLUBABBR] TEXT,
+    [DIVISIE] TEXT,
+    [DISTANCE] TEXT,
+    [CLOCKTIME] DATETIME,
+    [CLOCKDATE] DATETIME,
+    [MPM] TEXT,
+    [RINGNO] TEXT,
+    [RINGSECTION] TEXT,
+    [YEAR] TEXT,
+    [COLOUR] TEXT,
+    [SEX] TEXT,
+    [RACECODE] TEXT
+);

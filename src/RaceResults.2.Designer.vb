@@ -58,6 +58,7 @@ Partial Class RaceResults
         Me.TruckRaceNameListBox = New System.Windows.Forms.ListBox
         Me.TruckRaceProgramBindingSource = New System.Windows.Forms.BindingSource(Me.components)
         Me.TruckRaceProgramTableAdapter = New VelriRel.DataSet1TableAdapters.TruckRaceProgramTableAdapter
+        Me.SanpoDataTableAdapter = New VelriRel.DataSet1TableAdapters.SanpoDataTableAdapter
         Me.HiddenTruckRaceNameTextBox = New System.Windows.Forms.TextBox
         Me.HiddenTruckCategoryTextBox = New System.Windows.Forms.TextBox
         Me.HiddenTruckRace1TextBox = New System.Windows.Forms.TextBox
@@ -552,6 +553,10 @@ Partial Class RaceResults
         'TruckRaceProgramTableAdapter
         '
         Me.TruckRaceProgramTableAdapter.ClearBeforeFill = True
+        '
+        'SanpoDataTableAdapter
+        '
+        Me.SanpoDataTableAdapter.ClearBeforeFill = True
         '
         'HiddenTruckRaceNameTextBox
         '

@@ -73,6 +73,7 @@ Partial Public Class RaceResults
     Friend WithEvents TruckRaceNameListBox As System.Windows.Forms.ListBox
     Friend WithEvents TruckRaceProgramBindingSource As System.Windows.Forms.BindingSource
     Friend WithEvents TruckRaceProgramTableAdapter As VelriRel.DataSet1TableAdapters.TruckRaceProgramTableAdapter
+    Friend WithEvents SanpoDataTableAdapter As VelriRel.DataSet1TableAdapters.SanpoDataTableAdapter
     Friend WithEvents HiddenTruckRaceNameTextBox As System.Windows.Forms.TextBox
     Friend WithEvents HiddenTruckCategoryTextBox As System.Windows.Forms.TextBox
     Friend WithEvents HiddenTruckRace1TextBox As System.Windows.Forms.TextBox

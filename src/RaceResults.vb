@@ -16,6 +16,7 @@ Partial Public Class RaceResults
         Me.UnionInfoTableAdapter.Fill(Me.DataSet1.UnionInfo)
         Me.RaceProgramTableAdapter.Fill(Me.DataSet1.RaceProgram)
         Me.TruckRaceProgramTableAdapter.Fill(Me.DataSet1.TruckRaceProgram)
+        Me.SanpoDataTableAdapter.Fill(Me.DataSet1.SanpoData)
         Me.FormBorderStyle = Windows.Forms.FormBorderStyle.None
         Me.Location = New Point(0, 0)
 

@@ -306,18 +306,25 @@ Public Class JobTests
 
     <Fact>
     Public Sub Job10_SanpoRaceFile()
-        Using db = StandardDatabase(), form = OpenRaceResults()
-            Pick("Kimberley", form.UnionRadioButton, Nothing)
-            form.DataSet1.SanpoData.Rows.Add("1", "2", "3", "4", "L7", "Smith", "EAG", "N", "400.5", #11:26:05 AM#, #5/4/2024#, "1500.5", "R1", "ZA", "2024", "Blue", "C", "K1")
-            Dim folder = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments), "SANPO RaceFiles")
-            IO.Directory.CreateDirectory(folder)
-            Dim file = IO.Path.Combine(folder, "Kimberley.xml")
-            IO.File.Delete(file)
-            Assert.StartsWith("Done", Answer(Sub() form.CreateSanpoXMLfile()))
-            Dim item = XDocument.Load(file).Root.Element("item")
-            Assert.Equal({"L7", "N", "400.5", "2024/05/04", "K1"}, {item.Element("LOFTNO").Value, item.Element("DIVCODE").Value, item.Element("DISTANCE").Value, item.Element("CLOCKDATE").Value, item.Element("RACECODE").Value})
-            Assert.Equal(#11:26:05 AM#.ToString("T"), item.Element("CLOCKTIME").Value)
-            IO.File.Delete(file)
+        Using db = StandardDatabase()
+            For Each loft In {"L7", "L8"}
+                Insert(db, "SanpoData", "RECID", "1", "POSC", "2", "POSO", "3", "POSD", "4", "LOFTNO", loft, "NAME", "Smith", "CLUBABBR", "EAG", "DIVISIE", "N", "DISTANCE", "400.5",
+                       "CLOCKTIME", "2024-05-04 11:26:05", "CLOCKDATE", "2024-05-04 00:00:00", "MPM", "1500.5", "RINGNO", "R1", "RINGSECTION", "ZA", "YEAR", "2024", "COLOUR", "Blue", "SEX", "C", "RACECODE", "K1")
+            Next
+            Using form = OpenRaceResults()
+                Pick("Kimberley", form.UnionRadioButton, Nothing)
+                Dim folder = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments), "SANPO RaceFiles")
+                IO.Directory.CreateDirectory(folder)
+                Dim file = IO.Path.Combine(folder, "Kimberley.xml")
+                IO.File.Delete(file)
+                Assert.StartsWith("Done", Answer(Sub() form.CreateSanpoXMLfile()))
+                Dim items = XDocument.Load(file).Root.Elements("item").ToList()
+                Assert.Equal({"L7", "L8"}, items.Select(Function(i) i.Element("LOFTNO").Value))
+                Dim item = items(0)
+                Assert.Equal({"N", "400.5", "2024/05/04", "K1"}, {item.Element("DIVCODE").Value, item.Element("DISTANCE").Value, item.Element("CLOCKDATE").Value, item.Element("RACECODE").Value})
+                Assert.Equal(#11:26:05 AM#.ToString("T"), item.Element("CLOCKTIME").Value)
+                IO.File.Delete(file)
+            End Using
         End Using
     End Sub
 
