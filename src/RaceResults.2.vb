@@ -721,13 +721,14 @@ Partial Public Class RaceResults
                 If ClubRadioButton.Checked = True Then
                     Dim row1 = From row In DataSet1.Clubs Where row.ClubName = OrganisationComboBox.Text
                     ' First throws if the organisation text does not match a club in Clubs.
-                    ClubRaceResultRprt.DataDefinition.FormulaFields("OrgName").Text = "'" & row1.First.ClubFullName & " - " & SchemeComboBox.Text & "'"
+                    ClubRaceResultRprt.DataDefinition.FormulaFields("OrgName").Text = "'" & (row1.First.ClubFullName & " - " & SchemeComboBox.Text).Replace("'", "''") & "'"
                 Else
-                    ClubRaceResultRprt.DataDefinition.FormulaFields("OrgName").Text = "'" & OrganisationComboBox.Text.ToUpper & "'"
+                    ClubRaceResultRprt.DataDefinition.FormulaFields("OrgName").Text = "'" & OrganisationComboBox.Text.ToUpper.Replace("'", "''") & "'"
                 End If
-                ClubRaceResultRprt.DataDefinition.FormulaFields("RaceName").Text = "'" & HiddenTruckRaceNameTextBox.Text & "'"
+                ClubRaceResultRprt.DataDefinition.FormulaFields("RaceName").Text = "'" & HiddenTruckRaceNameTextBox.Text.Replace("'", "''") & "'"
                 ' Each value is wrapped in single quotes so Crystal reads the formula as a string
-                ' literal. Velocity is turned into text with the current culture's number format.
+                ' literal, and a quote inside a name is doubled. Velocity is turned into text with
+                ' the current culture's number format.
                 ClubRaceResultRprt.DataDefinition.FormulaFields("BestVelocity").Text = "'" & Velocity & "'"
                 ClubRaceResultRprt.DataDefinition.FormulaFields("ClockMayVar").Text = "'" & SecPerHour & "'"
 
@@ -738,11 +739,11 @@ Partial Public Class RaceResults
 
                 If ClubRadioButton.Checked = True Then
                     Dim row1 = From row In DataSet1.Clubs Where row.ClubName = OrganisationComboBox.Text
-                    ClubRaceResultsRprtLandscape.DataDefinition.FormulaFields("OrgName").Text = "'" & row1.First.ClubFullName & "'"
+                    ClubRaceResultsRprtLandscape.DataDefinition.FormulaFields("OrgName").Text = "'" & row1.First.ClubFullName.Replace("'", "''") & "'"
                 Else
-                    ClubRaceResultsRprtLandscape.DataDefinition.FormulaFields("OrgName").Text = "'" & OrganisationComboBox.Text.ToUpper & "'"
+                    ClubRaceResultsRprtLandscape.DataDefinition.FormulaFields("OrgName").Text = "'" & OrganisationComboBox.Text.ToUpper.Replace("'", "''") & "'"
                 End If
-                ClubRaceResultsRprtLandscape.DataDefinition.FormulaFields("RaceName").Text = "'" & HiddenTruckRaceNameTextBox.Text & "'"
+                ClubRaceResultsRprtLandscape.DataDefinition.FormulaFields("RaceName").Text = "'" & HiddenTruckRaceNameTextBox.Text.Replace("'", "''") & "'"
                 ClubRaceResultsRprtLandscape.DataDefinition.FormulaFields("BestVelocity").Text = "'" & Velocity & "'"
                 ClubRaceResultsRprtLandscape.DataDefinition.FormulaFields("ClockMayVar").Text = "'" & SecPerHour & "'"
 
@@ -774,12 +775,12 @@ Partial Public Class RaceResults
 
             If LandscapeCheckBox.Checked = False Then
                 RaceResultsRprt.SetDataSource(DataSet1)
-                RaceResultsRprt.DataDefinition.FormulaFields("OrgName").Text = "'" & OrgName & "'"
+                RaceResultsRprt.DataDefinition.FormulaFields("OrgName").Text = "'" & OrgName.Replace("'", "''") & "'"
                 If LeagueRadioButton.Checked = True Then
-                    RaceResultsRprt.DataDefinition.FormulaFields("OrgName").Text = "'" & OrgName & " - " & SchemeComboBox.Text & "'"
+                    RaceResultsRprt.DataDefinition.FormulaFields("OrgName").Text = "'" & (OrgName & " - " & SchemeComboBox.Text).Replace("'", "''") & "'"
                 End If
-                RaceResultsRprt.DataDefinition.FormulaFields("RaceName").Text = "'" & HiddenTruckRaceNameTextBox.Text & "'"
-                RaceResultsRprt.DataDefinition.FormulaFields("ExclClubs").Text = "'" & Outclubs & "'"
+                RaceResultsRprt.DataDefinition.FormulaFields("RaceName").Text = "'" & HiddenTruckRaceNameTextBox.Text.Replace("'", "''") & "'"
+                RaceResultsRprt.DataDefinition.FormulaFields("ExclClubs").Text = "'" & Outclubs.Replace("'", "''") & "'"
                 RaceResultsRprt.DataDefinition.FormulaFields("BestVelocity").Text = "'" & Velocity & "'"
                 RaceResultsRprt.DataDefinition.FormulaFields("ClockMayVar").Text = "'" & SecPerHour & "'"
                 RaceResultsRprt.DataDefinition.FormulaFields("Members").Text = members
@@ -798,9 +799,9 @@ Partial Public Class RaceResults
                     RaceResultsRprtLandscape.ReportDefinition.ReportObjects("Text4").ObjectFormat.EnableSuppress = True
                 End If
 
-                RaceResultsRprtLandscape.DataDefinition.FormulaFields("OrgName").Text = "'" & OrgName & "'"
-                RaceResultsRprtLandscape.DataDefinition.FormulaFields("RaceName").Text = "'" & HiddenTruckRaceNameTextBox.Text & "'"
-                RaceResultsRprtLandscape.DataDefinition.FormulaFields("ExclClubs").Text = "'" & Outclubs & "'"
+                RaceResultsRprtLandscape.DataDefinition.FormulaFields("OrgName").Text = "'" & OrgName.Replace("'", "''") & "'"
+                RaceResultsRprtLandscape.DataDefinition.FormulaFields("RaceName").Text = "'" & HiddenTruckRaceNameTextBox.Text.Replace("'", "''") & "'"
+                RaceResultsRprtLandscape.DataDefinition.FormulaFields("ExclClubs").Text = "'" & Outclubs.Replace("'", "''") & "'"
                 RaceResultsRprtLandscape.DataDefinition.FormulaFields("BestVelocity").Text = "'" & Velocity & "'"
                 RaceResultsRprtLandscape.DataDefinition.FormulaFields("ClockMayVar").Text = "'" & SecPerHour & "'"
                 RaceResultsRprtLandscape.DataDefinition.FormulaFields("Members").Text = members
@@ -862,8 +863,8 @@ Partial Public Class RaceResults
                 Dim day1 = (From row In DataSet1.RaceResults Select row.DateComp Distinct)
                 SetOverNightDetail(DateValue(day1.First))
                 ChecklistRprt.SetDataSource(DataSet1)
-                ChecklistRprt.DataDefinition.FormulaFields("OrgName").Text = "'" & OrganisationComboBox.Text.ToUpper & " - CHECKLIST'"
-                ChecklistRprt.DataDefinition.FormulaFields("RaceName").Text = "'" & HiddenRaceNameTextBox.Text & "'"
+                ChecklistRprt.DataDefinition.FormulaFields("OrgName").Text = "'" & OrganisationComboBox.Text.ToUpper.Replace("'", "''") & " - CHECKLIST'"
+                ChecklistRprt.DataDefinition.FormulaFields("RaceName").Text = "'" & HiddenRaceNameTextBox.Text.Replace("'", "''") & "'"
                 ChecklistRprt.DataDefinition.FormulaFields("Day1CloseTime").Text = "'" & Day1CloseTime & "'"
                 ChecklistRprt.DataDefinition.FormulaFields("Day2DarkHours").Text = "'" & Day2DarkHours & "'"
                 ChecklistRprt.DataDefinition.FormulaFields("Day2OpenTime").Text = "'" & Day2OpenTime & "'"
@@ -893,11 +894,11 @@ Partial Public Class RaceResults
                     ClubRaceResultRprt.SetDataSource(DataSet1)
                     If ClubRadioButton.Checked = True Then
                         Dim row1 = From row In DataSet1.Clubs Where row.ClubName = OrganisationComboBox.Text
-                        ClubRaceResultRprt.DataDefinition.FormulaFields("OrgName").Text = "'" & row1.First.ClubFullName & "'"
+                        ClubRaceResultRprt.DataDefinition.FormulaFields("OrgName").Text = "'" & row1.First.ClubFullName.Replace("'", "''") & "'"
                     Else
-                        ClubRaceResultRprt.DataDefinition.FormulaFields("OrgName").Text = "'" & OrganisationComboBox.Text.ToUpper & "'"
+                        ClubRaceResultRprt.DataDefinition.FormulaFields("OrgName").Text = "'" & OrganisationComboBox.Text.ToUpper.Replace("'", "''") & "'"
                     End If
-                    ClubRaceResultRprt.DataDefinition.FormulaFields("RaceName").Text = "'" & HiddenTruckRaceNameTextBox.Text & "'"
+                    ClubRaceResultRprt.DataDefinition.FormulaFields("RaceName").Text = "'" & HiddenTruckRaceNameTextBox.Text.Replace("'", "''") & "'"
                     ClubRaceResultRprt.DataDefinition.FormulaFields("BestVelocity").Text = "'" & Velocity & "'"
                     ClubRaceResultRprt.DataDefinition.FormulaFields("ClockMayVar").Text = "'" & SecPerHour & "'"
                     ClubRaceResultRprt.DataDefinition.FormulaFields("Members").Text = UnionMemText
@@ -910,12 +911,12 @@ Partial Public Class RaceResults
 
                     If ClubRadioButton.Checked = True Then
                         Dim row1 = From row In DataSet1.Clubs Where row.ClubName = OrganisationComboBox.Text
-                        ClubRaceResultsRprtLandscape.DataDefinition.FormulaFields("OrgName").Text = "'" & row1.First.ClubFullName & "'"
+                        ClubRaceResultsRprtLandscape.DataDefinition.FormulaFields("OrgName").Text = "'" & row1.First.ClubFullName.Replace("'", "''") & "'"
                     Else
-                        ClubRaceResultsRprtLandscape.DataDefinition.FormulaFields("OrgName").Text = "'" & OrganisationComboBox.Text.ToUpper & "'"
+                        ClubRaceResultsRprtLandscape.DataDefinition.FormulaFields("OrgName").Text = "'" & OrganisationComboBox.Text.ToUpper.Replace("'", "''") & "'"
                     End If
 
-                    ClubRaceResultsRprtLandscape.DataDefinition.FormulaFields("RaceName").Text = "'" & HiddenTruckRaceNameTextBox.Text & "'"
+                    ClubRaceResultsRprtLandscape.DataDefinition.FormulaFields("RaceName").Text = "'" & HiddenTruckRaceNameTextBox.Text.Replace("'", "''") & "'"
                     ClubRaceResultsRprtLandscape.DataDefinition.FormulaFields("BestVelocity").Text = "'" & Velocity & "'"
                     ClubRaceResultsRprtLandscape.DataDefinition.FormulaFields("ClockMayVar").Text = "'" & SecPerHour & "'"
                     ClubRaceResultsRprtLandscape.DataDefinition.FormulaFields("Members").Text = UnionMemText

@@ -799,9 +799,7 @@ Partial Public Class RaceResults
 
             End If
 
-            ' The LEAGUE RESULTS section further down also matches these buttons. It appends its
-            ' own Velocity ranking to this table without clearing it, then renumbers Position over
-            ' all rows, including these.
+            ' The LEAGUE RESULTS section further down leaves the rows placed here as they are.
             FedRace_sortedByVelocity.Take(PlacesToDisplay).CopyToDataTable(DataSet1.TempRaceResults, LoadOption.PreserveChanges)
 
 
@@ -839,8 +837,7 @@ Partial Public Class RaceResults
             DataSet1.TempRaceResultsNoBoard.Clear()
 
             ' No IncludeJuniors test here: rows of every Variation are ranked. The LEAGUE RESULTS
-            ' section further down also matches these buttons and adds its own rows to
-            ' TempRaceResults without clearing.
+            ' section further down leaves the rows placed here as they are.
             Dim FedRace_sortedByVelocity = From RaceResultsRow In DataSet1.RaceResults _
               Where RaceResultsRow.RaceName = Me.RaceNameListBox.Text _
               And RaceResultsRow.Year <> "2009" _
@@ -1114,9 +1111,8 @@ Partial Public Class RaceResults
         '***********
         If CombineRadioButton.Checked = True And LeagueRadioButton.Checked = True Then
 
-            ' No IncludeJuniors test here. The LEAGUE RESULTS section further down also matches
-            ' these buttons and appends a Velocity-ordered copy after these LeagueVelocity-ordered
-            ' rows, renumbering Position over all of them.
+            ' No IncludeJuniors test here. The LEAGUE RESULTS section further down leaves these
+            ' LeagueVelocity-ordered rows as they are.
             Dim CombineRace_SortedByVelocity = From RaceResultsRow In DataSet1.RaceResults _
               Where RaceResultsRow.RaceName = Me.RaceNameListBox.Text _
               And RaceResultsRow.Year <> "2009" _
@@ -1272,8 +1268,8 @@ Partial Public Class RaceResults
             If LeagueRadioButton.Checked = True And ClubRadioButton.Checked = True Then
 
                 ' With the club and league buttons set, the club-and-league section after the
-                ' report step copies the same race again, in LeagueVelocity order, onto the rows
-                ' placed here without clearing them.
+                ' report step clears the rows placed here and copies the race in LeagueVelocity
+                ' order.
                 Dim ClubRace_SortedByVelocity = From RaceResultsRow In DataSet1.RaceResults _
                 Where RaceResultsRow.RaceName = Me.RaceNameListBox.Text _
                 And RaceResultsRow.Year <> "2009" _
@@ -1315,10 +1311,9 @@ Partial Public Class RaceResults
 
             'FOR COMBINE LEAGUES
 
-            If LeagueRadioButton.Checked = True And CombineRadioButton.Checked = True Then
+            If LeagueRadioButton.Checked = True And CombineRadioButton.Checked = True And DataSet1.TempRaceResults.Rows.Count = 0 Then
 
-                ' Appended after any rows the combine league section above already placed in the
-                ' table.
+                ' Runs only when the combine league section above placed no rows in the table.
                 Dim CombineRace_SortedByVelocity = From RaceResultsRow In DataSet1.RaceResults _
                 Where RaceResultsRow.RaceName = Me.RaceNameListBox.Text _
                 And RaceResultsRow.Year <> "2009" _
@@ -1357,10 +1352,9 @@ Partial Public Class RaceResults
 
             'FOR FED LEAGUES
 
-            If LeagueRadioButton.Checked = True And FedRadioButton.Checked = True Then
+            If LeagueRadioButton.Checked = True And FedRadioButton.Checked = True And DataSet1.TempRaceResults.Rows.Count = 0 Then
 
-                ' Appended after any rows the federation league sections above already placed in
-                ' the table.
+                ' Runs only when the federation league sections above placed no rows in the table.
                 Dim FedRace_SortedByVelocity = From RaceResultsRow In DataSet1.RaceResults _
                 Where RaceResultsRow.RaceName = Me.RaceNameListBox.Text _
                 And RaceResultsRow.Year <> "2009" _
@@ -1779,10 +1773,10 @@ Partial Public Class RaceResults
                 RaceResultsRprt.SetDataSource(DataSet1)
                 ' Formula fields are looked up by name in the report, so a name changed on either
                 ' side must be changed on the other. Each value is wrapped in single quotes to
-                ' make it a Crystal string literal.
-                RaceResultsRprt.DataDefinition.FormulaFields("OrgName").Text = "'" & OrgName & "'"
-                RaceResultsRprt.DataDefinition.FormulaFields("RaceName").Text = "'" & Me.RaceNameListBox.Text & "'"
-                RaceResultsRprt.DataDefinition.FormulaFields("ExclClubs").Text = "'" & OutstandingClubs & "'"
+                ' make it a Crystal string literal, and a quote inside a name is doubled.
+                RaceResultsRprt.DataDefinition.FormulaFields("OrgName").Text = "'" & OrgName.Replace("'", "''") & "'"
+                RaceResultsRprt.DataDefinition.FormulaFields("RaceName").Text = "'" & Me.RaceNameListBox.Text.Replace("'", "''") & "'"
+                RaceResultsRprt.DataDefinition.FormulaFields("ExclClubs").Text = "'" & OutstandingClubs.Replace("'", "''") & "'"
                 ' The Decimal is turned into text with the current culture's number format.
                 RaceResultsRprt.DataDefinition.FormulaFields("BestVelocity").Text = "'" & BestVelocity & "'"
                 RaceResultsRprt.DataDefinition.FormulaFields("ClockMayVar").Text = "'" & ClockMaxVar & "'"
@@ -1798,13 +1792,13 @@ Partial Public Class RaceResults
                     RaceResultsRprtLandscape.ReportDefinition.ReportObjects.Item("FedPools1").ObjectFormat.EnableSuppress = True
                     RaceResultsRprtLandscape.ReportDefinition.ReportObjects.Item("Text4").ObjectFormat.EnableSuppress = True
                 End If
-                RaceResultsRprtLandscape.DataDefinition.FormulaFields("SP1").Text = "'" & Prize1Nm & "'"
-                RaceResultsRprtLandscape.DataDefinition.FormulaFields("SP2").Text = "'" & Prize2Nm & "'"
-                RaceResultsRprtLandscape.DataDefinition.FormulaFields("SP3").Text = "'" & Prize3Nm & "'"
-                RaceResultsRprtLandscape.DataDefinition.FormulaFields("SP4").Text = "'" & Prize4Nm & "'"
-                RaceResultsRprtLandscape.DataDefinition.FormulaFields("OrgName").Text = "'" & OrgName & "'"
-                RaceResultsRprtLandscape.DataDefinition.FormulaFields("RaceName").Text = "'" & Me.RaceNameListBox.Text & "'"
-                RaceResultsRprtLandscape.DataDefinition.FormulaFields("ExclClubs").Text = "'" & OutstandingClubs & "'"
+                RaceResultsRprtLandscape.DataDefinition.FormulaFields("SP1").Text = "'" & Prize1Nm.Replace("'", "''") & "'"
+                RaceResultsRprtLandscape.DataDefinition.FormulaFields("SP2").Text = "'" & Prize2Nm.Replace("'", "''") & "'"
+                RaceResultsRprtLandscape.DataDefinition.FormulaFields("SP3").Text = "'" & Prize3Nm.Replace("'", "''") & "'"
+                RaceResultsRprtLandscape.DataDefinition.FormulaFields("SP4").Text = "'" & Prize4Nm.Replace("'", "''") & "'"
+                RaceResultsRprtLandscape.DataDefinition.FormulaFields("OrgName").Text = "'" & OrgName.Replace("'", "''") & "'"
+                RaceResultsRprtLandscape.DataDefinition.FormulaFields("RaceName").Text = "'" & Me.RaceNameListBox.Text.Replace("'", "''") & "'"
+                RaceResultsRprtLandscape.DataDefinition.FormulaFields("ExclClubs").Text = "'" & OutstandingClubs.Replace("'", "''") & "'"
                 RaceResultsRprtLandscape.DataDefinition.FormulaFields("BestVelocity").Text = "'" & BestVelocity & "'"
                 RaceResultsRprtLandscape.DataDefinition.FormulaFields("ClockMayVar").Text = "'" & ClockMaxVar & "'"
                 RaceResultsRprtLandscape.DataDefinition.FormulaFields("Members").Text = MembersString
@@ -1871,13 +1865,13 @@ Partial Public Class RaceResults
             'find the Checklist and display on Checklist Report
             If CheckListCheckBox.Checked = True Then
 
-                ' BirdClock.Value throws InvalidOperationException for a row whose BirdClock is
-                ' empty. With the checklist on, every RaceResults row outside Year "2009", in any
-                ' race, therefore needs a clock time. Distinct keeps first-seen order, so
-                ' Clubdates.First is the date of the first such row in table order, which need not
-                ' be the earliest date.
+                ' The clock dates of the chosen race's clocked birds outside Year "2009". Distinct
+                ' keeps first-seen order, so Clubdates.First is the date of the first such row in
+                ' table order, which need not be the earliest date.
                 Dim Clubdates = (From RaceResultsRow In DataSet1.RaceResults _
                                        Where RaceResultsRow.Year <> "2009" _
+                                       And RaceResultsRow.RaceName = Me.RaceNameListBox.Text _
+                                       And RaceResultsRow.BirdClock IsNot Nothing _
                                        Select RaceResultsRow.BirdClock.Value.Date).Distinct
 
                 ' The Day1CloseTime to Day3OpenTime values written to the checklist below are
@@ -1885,8 +1879,8 @@ Partial Public Class RaceResults
                 SetOverNightDetail(DateValue(Clubdates.First))
 
                 ChecklistRprt.SetDataSource(DataSet1)
-                ChecklistRprt.DataDefinition.FormulaFields("OrgName").Text = "'" & OrganisationComboBox.Text.ToUpper & " - CHECKLIST'"
-                ChecklistRprt.DataDefinition.FormulaFields("RaceName").Text = "'" & Me.RaceNameListBox.Text & "'"
+                ChecklistRprt.DataDefinition.FormulaFields("OrgName").Text = "'" & OrganisationComboBox.Text.ToUpper.Replace("'", "''") & " - CHECKLIST'"
+                ChecklistRprt.DataDefinition.FormulaFields("RaceName").Text = "'" & Me.RaceNameListBox.Text.Replace("'", "''") & "'"
                 ChecklistRprt.DataDefinition.FormulaFields("Day1CloseTime").Text = "'" & Day1CloseTime & "'"
                 ChecklistRprt.DataDefinition.FormulaFields("Day2DarkHours").Text = "'" & Day2DarkHours & "'"
                 ChecklistRprt.DataDefinition.FormulaFields("Day2OpenTime").Text = "'" & Day2OpenTime & "'"
@@ -1917,11 +1911,11 @@ Partial Public Class RaceResults
                         ' First throws InvalidOperationException if OrganisationComboBox.Text
                         ' matches no ClubName. The club's full name is shown as the title.
                         Dim ClubName = (From ClubsRow In DataSet1.Clubs Where ClubsRow.ClubName = OrganisationComboBox.Text).First
-                        ClubRaceResultRprt.DataDefinition.FormulaFields("OrgName").Text = "'" & ClubName.ClubFullName & "'"
+                        ClubRaceResultRprt.DataDefinition.FormulaFields("OrgName").Text = "'" & ClubName.ClubFullName.Replace("'", "''") & "'"
                     Else
-                        ClubRaceResultRprt.DataDefinition.FormulaFields("OrgName").Text = "'" & OrganisationComboBox.Text.ToUpper & "'"
+                        ClubRaceResultRprt.DataDefinition.FormulaFields("OrgName").Text = "'" & OrganisationComboBox.Text.ToUpper.Replace("'", "''") & "'"
                     End If
-                    ClubRaceResultRprt.DataDefinition.FormulaFields("RaceName").Text = "'" & Me.RaceNameListBox.Text & "'"
+                    ClubRaceResultRprt.DataDefinition.FormulaFields("RaceName").Text = "'" & Me.RaceNameListBox.Text.Replace("'", "''") & "'"
                     ClubRaceResultRprt.DataDefinition.FormulaFields("BestVelocity").Text = "'" & BestVelocity & "'"
                     ClubRaceResultRprt.DataDefinition.FormulaFields("ClockMayVar").Text = "'" & ClockMaxVar & "'"
                     ClubRaceResultRprt.DataDefinition.FormulaFields("Members").Text = MembersString
@@ -1933,15 +1927,15 @@ Partial Public Class RaceResults
                     ClubRaceResultsRprtLandscape.SetDataSource(DataSet1)
                     If ClubRadioButton.Checked = True Then
                         Dim ClubName = (From ClubsRow In DataSet1.Clubs Where ClubsRow.ClubName = OrganisationComboBox.Text).First
-                        ClubRaceResultsRprtLandscape.DataDefinition.FormulaFields("OrgName").Text = "'" & ClubName.ClubFullName & "'"
+                        ClubRaceResultsRprtLandscape.DataDefinition.FormulaFields("OrgName").Text = "'" & ClubName.ClubFullName.Replace("'", "''") & "'"
                     Else
-                        ClubRaceResultsRprtLandscape.DataDefinition.FormulaFields("OrgName").Text = "'" & OrganisationComboBox.Text.ToUpper & "'"
+                        ClubRaceResultsRprtLandscape.DataDefinition.FormulaFields("OrgName").Text = "'" & OrganisationComboBox.Text.ToUpper.Replace("'", "''") & "'"
                     End If
-                    ClubRaceResultsRprtLandscape.DataDefinition.FormulaFields("SP1").Text = "'" & Prize1Nm & "'"
-                    ClubRaceResultsRprtLandscape.DataDefinition.FormulaFields("SP2").Text = "'" & Prize2Nm & "'"
-                    ClubRaceResultsRprtLandscape.DataDefinition.FormulaFields("SP3").Text = "'" & Prize3Nm & "'"
-                    ClubRaceResultsRprtLandscape.DataDefinition.FormulaFields("SP4").Text = "'" & Prize4Nm & "'"
-                    ClubRaceResultsRprtLandscape.DataDefinition.FormulaFields("RaceName").Text = "'" & Me.RaceNameListBox.Text & "'"
+                    ClubRaceResultsRprtLandscape.DataDefinition.FormulaFields("SP1").Text = "'" & Prize1Nm.Replace("'", "''") & "'"
+                    ClubRaceResultsRprtLandscape.DataDefinition.FormulaFields("SP2").Text = "'" & Prize2Nm.Replace("'", "''") & "'"
+                    ClubRaceResultsRprtLandscape.DataDefinition.FormulaFields("SP3").Text = "'" & Prize3Nm.Replace("'", "''") & "'"
+                    ClubRaceResultsRprtLandscape.DataDefinition.FormulaFields("SP4").Text = "'" & Prize4Nm.Replace("'", "''") & "'"
+                    ClubRaceResultsRprtLandscape.DataDefinition.FormulaFields("RaceName").Text = "'" & Me.RaceNameListBox.Text.Replace("'", "''") & "'"
                     ClubRaceResultsRprtLandscape.DataDefinition.FormulaFields("BestVelocity").Text = "'" & BestVelocity & "'"
                     ClubRaceResultsRprtLandscape.DataDefinition.FormulaFields("ClockMayVar").Text = "'" & ClockMaxVar & "'"
                     ClubRaceResultsRprtLandscape.DataDefinition.FormulaFields("Members").Text = MembersString
@@ -1994,6 +1988,8 @@ Partial Public Class RaceResults
             End If
 
 
+            ' Replaces the Velocity-ordered rows the LEAGUE RESULTS section placed for the club.
+            DataSet1.TempRaceResults.Clear()
             ClubRace_SortedByVelocity.Take(PlacesToDisplay).CopyToDataTable(DataSet1.TempRaceResults, LoadOption.PreserveChanges)
             BestVelocity = ClubRace_SortedByVelocity.First.Velocity
 
@@ -2003,13 +1999,15 @@ Partial Public Class RaceResults
 
                 Dim Clubdates = (From RaceResultsRow In DataSet1.RaceResults _
                                        Where RaceResultsRow.Year <> "2009" _
+                                       And RaceResultsRow.RaceName = Me.RaceNameListBox.Text _
+                                       And RaceResultsRow.BirdClock IsNot Nothing _
                                        Select RaceResultsRow.BirdClock.Value.Date).Distinct
 
                 SetOverNightDetail(DateValue(Clubdates.First))
 
                 ChecklistRprt.SetDataSource(DataSet1)
-                ChecklistRprt.DataDefinition.FormulaFields("OrgName").Text = "'" & OrganisationComboBox.Text.ToUpper & " - CHECKLIST'"
-                ChecklistRprt.DataDefinition.FormulaFields("RaceName").Text = "'" & Me.RaceNameListBox.Text & "'"
+                ChecklistRprt.DataDefinition.FormulaFields("OrgName").Text = "'" & OrganisationComboBox.Text.ToUpper.Replace("'", "''") & " - CHECKLIST'"
+                ChecklistRprt.DataDefinition.FormulaFields("RaceName").Text = "'" & Me.RaceNameListBox.Text.Replace("'", "''") & "'"
                 ChecklistRprt.DataDefinition.FormulaFields("Day1CloseTime").Text = "'" & Day1CloseTime & "'"
                 ChecklistRprt.DataDefinition.FormulaFields("Day2DarkHours").Text = "'" & Day2DarkHours & "'"
                 ChecklistRprt.DataDefinition.FormulaFields("Day2OpenTime").Text = "'" & Day2OpenTime & "'"
@@ -2037,11 +2035,11 @@ Partial Public Class RaceResults
                         Dim ClubName = (From ClubsRow In DataSet1.Clubs Where ClubsRow.ClubName = OrganisationComboBox.Text).First
                         ' The portrait title adds the scheme text; the landscape title below does
                         ' not.
-                        ClubRaceResultRprt.DataDefinition.FormulaFields("OrgName").Text = "'" & ClubName.ClubFullName & " - " & SchemeComboBox.Text & "'"
+                        ClubRaceResultRprt.DataDefinition.FormulaFields("OrgName").Text = "'" & (ClubName.ClubFullName & " - " & SchemeComboBox.Text).Replace("'", "''") & "'"
                     Else
-                        ClubRaceResultRprt.DataDefinition.FormulaFields("OrgName").Text = "'" & OrganisationComboBox.Text.ToUpper & "'"
+                        ClubRaceResultRprt.DataDefinition.FormulaFields("OrgName").Text = "'" & OrganisationComboBox.Text.ToUpper.Replace("'", "''") & "'"
                     End If
-                    ClubRaceResultRprt.DataDefinition.FormulaFields("RaceName").Text = "'" & Me.RaceNameListBox.Text & "'"
+                    ClubRaceResultRprt.DataDefinition.FormulaFields("RaceName").Text = "'" & Me.RaceNameListBox.Text.Replace("'", "''") & "'"
                     ClubRaceResultRprt.DataDefinition.FormulaFields("BestVelocity").Text = "'" & BestVelocity & "'"
                     ClubRaceResultRprt.DataDefinition.FormulaFields("ClockMayVar").Text = "'" & ClockMaxVar & "'"
                     ClubRaceResultRprt.DataDefinition.FormulaFields("Members").Text = MembersString
@@ -2054,15 +2052,15 @@ Partial Public Class RaceResults
 
                     If ClubRadioButton.Checked = True Then
                         Dim ClubName = (From ClubsRow In DataSet1.Clubs Where ClubsRow.ClubName = OrganisationComboBox.Text).First
-                        ClubRaceResultsRprtLandscape.DataDefinition.FormulaFields("OrgName").Text = "'" & ClubName.ClubFullName & "'"
+                        ClubRaceResultsRprtLandscape.DataDefinition.FormulaFields("OrgName").Text = "'" & ClubName.ClubFullName.Replace("'", "''") & "'"
                     Else
-                        ClubRaceResultsRprtLandscape.DataDefinition.FormulaFields("OrgName").Text = "'" & OrganisationComboBox.Text.ToUpper & "'"
+                        ClubRaceResultsRprtLandscape.DataDefinition.FormulaFields("OrgName").Text = "'" & OrganisationComboBox.Text.ToUpper.Replace("'", "''") & "'"
                     End If
-                    ClubRaceResultsRprtLandscape.DataDefinition.FormulaFields("SP1").Text = "'" & Prize1Nm & "'"
-                    ClubRaceResultsRprtLandscape.DataDefinition.FormulaFields("SP2").Text = "'" & Prize2Nm & "'"
-                    ClubRaceResultsRprtLandscape.DataDefinition.FormulaFields("SP3").Text = "'" & Prize3Nm & "'"
-                    ClubRaceResultsRprtLandscape.DataDefinition.FormulaFields("SP4").Text = "'" & Prize4Nm & "'"
-                    ClubRaceResultsRprtLandscape.DataDefinition.FormulaFields("RaceName").Text = "'" & Me.RaceNameListBox.Text & "'"
+                    ClubRaceResultsRprtLandscape.DataDefinition.FormulaFields("SP1").Text = "'" & Prize1Nm.Replace("'", "''") & "'"
+                    ClubRaceResultsRprtLandscape.DataDefinition.FormulaFields("SP2").Text = "'" & Prize2Nm.Replace("'", "''") & "'"
+                    ClubRaceResultsRprtLandscape.DataDefinition.FormulaFields("SP3").Text = "'" & Prize3Nm.Replace("'", "''") & "'"
+                    ClubRaceResultsRprtLandscape.DataDefinition.FormulaFields("SP4").Text = "'" & Prize4Nm.Replace("'", "''") & "'"
+                    ClubRaceResultsRprtLandscape.DataDefinition.FormulaFields("RaceName").Text = "'" & Me.RaceNameListBox.Text.Replace("'", "''") & "'"
                     ClubRaceResultsRprtLandscape.DataDefinition.FormulaFields("BestVelocity").Text = "'" & BestVelocity & "'"
                     ClubRaceResultsRprtLandscape.DataDefinition.FormulaFields("ClockMayVar").Text = "'" & ClockMaxVar & "'"
                     ClubRaceResultsRprtLandscape.DataDefinition.FormulaFields("Members").Text = MembersString

@@ -486,10 +486,10 @@ Partial Public Class RaceResults
         'OPEN - CLOSE = DARK HOURS MINUTES, added to the Day 2 dark minutes
         DarkHoursDay3 = DateDiff("n", LoftCloseTime, LoftOpenTime) + DarkHoursDay2
 
-        ' The total is cumulative over both nights. From 1440 minutes upward TimeSerial rolls past
-        ' midnight and TimeValue keeps only the time, so 25 hours is stored as 01:00.
-        sDay3CalcTime = DateValue(CStr(BirdNextDay1Date)) & " " & _
-                        TimeValue(TimeSerial(0, DarkHoursDay3, 0))
+        ' The total is cumulative over both nights. The minutes are added to the next day's date,
+        ' so from 1440 minutes upward the whole days carry into the date: 25 hours is stored as
+        ' 01:00 on the day after.
+        sDay3CalcTime = CStr(DateAdd(DateInterval.Minute, DarkHoursDay3, DateValue(CStr(BirdNextDay1Date))))
 
         Day2CloseTime = LoftCloseTime
         Day3OpenTime = LoftOpenTime
@@ -576,10 +576,10 @@ Partial Public Class RaceResults
                 writer.WriteElementString("CLUBABBR", SanpoData.CLUBABBR)
                 writer.WriteElementString("DIVCODE", SanpoData.DIVISIE)
                 writer.WriteElementString("DISTANCE", SanpoData.DISTANCE)
-                writer.WriteElementString("CLOCKTIME", SanpoData.CLOCKTIME.ToString("T"))
-                ' In a custom format, "/" is the current culture's date separator, so the written
-                ' date may use dots or dashes. "T" above is the culture's long time pattern.
-                writer.WriteElementString("CLOCKDATE", SanpoData.CLOCKDATE.ToString("yyyy/MM/dd"))
+                writer.WriteElementString("CLOCKTIME", SanpoData.CLOCKTIME.ToString("T", Globalization.CultureInfo.InvariantCulture))
+                ' The invariant culture keeps the layout fixed whatever the machine's culture:
+                ' "/" as the date separator, and "T" as HH:mm:ss.
+                writer.WriteElementString("CLOCKDATE", SanpoData.CLOCKDATE.ToString("yyyy/MM/dd", Globalization.CultureInfo.InvariantCulture))
                 writer.WriteElementString("MPM", SanpoData.MPM)
                 writer.WriteElementString("RINGNO", SanpoData.RINGNO)
                 writer.WriteElementString("RINGSECTION", SanpoData.RINGSECTION)

@@ -139,7 +139,7 @@ Public Class JobTests
                 form.SchemeComboBox.SelectedItem = "10 Bird Sc"
                 Assert.Null(Print(form))
                 Assert.Equal("'North Fed - 10 BIRD SC'", Formula("OrgName"))
-                Assert.StartsWith("Brown 1/", Printed())
+                Assert.Equal("Brown 1/1, Smith 2/1", Printed())
             End Using
         End Using
     End Sub
@@ -158,7 +158,7 @@ Public Class JobTests
                 form.SchemeComboBox.SelectedItem = "JUNIORS"
                 Assert.Null(Print(form))
                 Assert.Equal("'Section A - JUNIORS'", Formula("OrgName"))
-                Assert.StartsWith("Brown 1/1", Printed())
+                Assert.Equal("Brown 1/1, Smith 2/1", Printed())
             End Using
         End Using
     End Sub
@@ -220,6 +220,8 @@ Public Class JobTests
     <Fact>
     Public Sub Job07h_ClubChecklistWithTheOvernightTimes()
         Using db = StandardDatabase()
+            AddBird(db, "NoClock", "Eagles", 1200, "BirdClock", DBNull.Value)
+            AddBird(db, "Early", "Eagles", 1300, "RaceName", "Bloemfontein", "BirdClock", "2024-04-27 11:00:00")
             AddBird(db, "Smith", "Eagles", 1400)
             Using form = OpenRaceResults()
                 Pick("Kimberley", form.ClubRadioButton, "Eagles")
@@ -249,7 +251,7 @@ Public Class JobTests
                 Assert.Null(Print(form))
                 Assert.IsType(Of ClubRaceResultRprt)(Report())
                 Assert.Equal("'Eagles Racing Club - 5 Bird Sc'", Formula("OrgName"))
-                Assert.StartsWith("Smith", Printed())
+                Assert.Equal({"Smith"}, Report().DataSource.Tables("TempRaceResults").Rows.Cast(Of DataRow)().Select(Function(r) r("LoftName")))
             End Using
         End Using
     End Sub
@@ -283,13 +285,14 @@ Public Class JobTests
             AddBird(db, "Smith", "Eagles", 1400, "Scheme", "A")
             AddBird(db, "Jones", "Hawks", 1500, "Scheme", "A")
             AddBird(db, "Brown", "Doves", 1300, "UnionName", "South Fed")
+            Insert(db, "Clubs", "ClubName", "O'Neil", "ClubFullName", "O'Neil Club", "UnionName", "South Fed")
             Insert(db, "Participants", "RaceName", "Truck One", "ClubName", "Highveld Union", "Members", 7, "Birds", 40)
             Using form = OpenRaceResults()
                 form.RadioButton2.Checked = True
                 form.UnionRadioButton.Checked = True
                 Assert.Null(Print(form))
                 Assert.Equal("Jones 1/1, Smith 2/2", Printed())
-                Assert.Equal({"'HIGHVELD UNION'", "'Truck One'", "'Members: 7'", "40", "'CLUBS OUTSTANDING:  Doves'"},
+                Assert.Equal({"'HIGHVELD UNION'", "'Truck One'", "'Members: 7'", "40", "'CLUBS OUTSTANDING:  Doves  -  O''Neil'"},
                              {Formula("OrgName"), Formula("RaceName"), Formula("Members"), Formula("Birds"), Formula("ExclClubs")})
             End Using
         End Using
@@ -317,12 +320,18 @@ Public Class JobTests
                 IO.Directory.CreateDirectory(folder)
                 Dim file = IO.Path.Combine(folder, "Kimberley.xml")
                 IO.File.Delete(file)
-                Assert.StartsWith("Done", Answer(Sub() form.CreateSanpoXMLfile()))
+                Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+                Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("fi-FI")
+                Try
+                    Assert.StartsWith("Done", Answer(Sub() form.CreateSanpoXMLfile()))
+                Finally
+                    Threading.Thread.CurrentThread.CurrentCulture = culture
+                End Try
                 Dim items = XDocument.Load(file).Root.Elements("item").ToList()
                 Assert.Equal({"L7", "L8"}, items.Select(Function(i) i.Element("LOFTNO").Value))
                 Dim item = items(0)
                 Assert.Equal({"N", "400.5", "2024/05/04", "K1"}, {item.Element("DIVCODE").Value, item.Element("DISTANCE").Value, item.Element("CLOCKDATE").Value, item.Element("RACECODE").Value})
-                Assert.Equal(#11:26:05 AM#.ToString("T"), item.Element("CLOCKTIME").Value)
+                Assert.Equal("11:26:05", item.Element("CLOCKTIME").Value)
                 IO.File.Delete(file)
             End Using
         End Using

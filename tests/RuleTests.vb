@@ -140,6 +140,12 @@ Public Class RuleTests
                 form.PlacesToPrintTextBox.Text = "1"
                 Assert.Null(Print(form))
                 Assert.Equal("Smith 1/1,   LOFTS  NOT  MAKING  THE 0/1, Jones 3/2, Brown 5/1", Printed())
+                form.LeagueRadioButton.Checked = True
+                form.SchemeComboBox.SelectedItem = "5 Bird Sc"
+                form.NoBoardLoftsCheckBox.Checked = True
+                form.PlacesToPrintTextBox.Text = "1"
+                Assert.Null(Print(form))
+                Assert.Equal("Smith 1/1,   LOFTS  NOT  MAKING  THE 0/1, Jones 3/1, Brown 5/1", Printed())
             End Using
         End Using
     End Sub
@@ -186,6 +192,19 @@ Public Class RuleTests
                     Assert.Equal(#6/23/2024#, time("Day3OpenTime").Date)
                     Dim night2 = time("Day3OpenTime") - time("Day2CloseTime")
                     Assert.Equal(#6/22/2024# + night1 + night2, time("Day3DarkHours"))
+                End Using
+            End Using
+            ' Two winter nights come to more than a day of dark time, which the total keeps.
+            Using db = StandardDatabase()
+                AddBird(db, "Smith", "Eagles", 1500, "BirdClock", "2024-12-21 14:00:00")
+                Using form = OpenRaceResults()
+                    Pick("Kimberley", form.ClubRadioButton, "Eagles")
+                    form.CheckListCheckBox.Checked = True
+                    Assert.Null(Print(form))
+                    Dim time = Function(name As String) CDate(Formula(name).Trim("'"c))
+                    Dim nights = (time("Day2OpenTime") - time("Day1CloseTime")) + (time("Day3OpenTime") - time("Day2CloseTime"))
+                    Assert.True(nights.TotalHours > 24)
+                    Assert.Equal(#12/22/2024# + nights, time("Day3DarkHours"))
                 End Using
             End Using
         Finally
