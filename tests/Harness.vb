@@ -133,6 +133,11 @@ Friend Module Harness
         Return Report().DataDefinition.FormulaFields(name).Text
     End Function
 
+    ''' <summary>The lofts of the rows the report prints, in order, joined by commas.</summary>
+    Function Lofts() As String
+        Return String.Join(",", Report().DataSource.Tables("TempRaceResults").Rows.Cast(Of DataRow)().Select(Function(r) r("LoftName")))
+    End Function
+
     ''' <summary>The rows the report prints, in order, as "loft position/membird".</summary>
     Function Printed() As String
         Return String.Join(", ", Report().DataSource.Tables("TempRaceResults").Rows.Cast(Of DataRow)().Select(

@@ -174,7 +174,7 @@ Public Class JobTests
                 form.SchemeComboBox.SelectedItem = "20 Bird Sc"
                 Assert.Null(Print(form))
                 Assert.Equal("'Highveld Union - 20 BIRD SC'", Formula("OrgName"))
-                Assert.Equal({"Jones", "Smith"}, Report().DataSource.Tables("TempRaceResults").Rows.Cast(Of DataRow)().Select(Function(r) r("LoftName")))
+                Assert.Equal("Jones,Smith", Lofts())
             End Using
         End Using
     End Sub
@@ -212,7 +212,7 @@ Public Class JobTests
                 Assert.Null(Print(form))
                 Assert.IsType(Of ClubRaceResultRprt)(Report())
                 Assert.Equal({"'Eagles Racing Club'", "'1500'", "'Members: 3'", "'Birds: 20'"}, {Formula("OrgName"), Formula("BestVelocity"), Formula("Members"), Formula("Birds")})
-                Assert.Equal({"Green", "Smith"}, Report().DataSource.Tables("TempRaceResults").Rows.Cast(Of DataRow)().Select(Function(r) r("LoftName")))
+                Assert.Equal("Green,Smith", Lofts())
             End Using
         End Using
     End Sub
@@ -251,7 +251,7 @@ Public Class JobTests
                 Assert.Null(Print(form))
                 Assert.IsType(Of ClubRaceResultRprt)(Report())
                 Assert.Equal("'Eagles Racing Club - 5 Bird Sc'", Formula("OrgName"))
-                Assert.Equal({"Smith"}, Report().DataSource.Tables("TempRaceResults").Rows.Cast(Of DataRow)().Select(Function(r) r("LoftName")))
+                Assert.Equal("Smith", Lofts())
             End Using
         End Using
     End Sub

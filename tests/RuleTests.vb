@@ -1,10 +1,6 @@
 ''' <summary>The rules that decide the results, and the mistakes Print Report checks.</summary>
 Public Class RuleTests
 
-    Private Shared Function Lofts() As String
-        Return String.Join(",", Report().DataSource.Tables("TempRaceResults").Rows.Cast(Of DataRow)().Select(Function(r) r("LoftName")))
-    End Function
-
     <Fact>
     Public Sub OnlyBirdsInTheClockWindowAndNot2009AreRanked()
         Using db = StandardDatabase()
@@ -176,6 +172,7 @@ Public Class RuleTests
         settings.UTCadjustment = 1
         settings.MinutesAfterSunset = 30
         settings.MinutesBeforeSunrise = 20
+        Dim time = Function(name As String) CDate(Formula(name).Trim("'"c))
         Try
             Using db = StandardDatabase()
                 AddBird(db, "Smith", "Eagles", 1500, "BirdClock", "2024-06-21 14:00:00", "ClockMid", "2024-06-21 06:00:00", "ClockEnd", "2024-06-22 06:00:00")
@@ -183,7 +180,6 @@ Public Class RuleTests
                     Pick("Kimberley", form.ClubRadioButton, "Eagles")
                     form.CheckListCheckBox.Checked = True
                     Assert.Null(Print(form))
-                    Dim time = Function(name As String) CDate(Formula(name).Trim("'"c))
                     Assert.InRange(time("Day1CloseTime"), #6/21/2024 9:48:00 PM#, #6/21/2024 9:54:00 PM#)
                     Assert.InRange(time("Day2OpenTime"), #6/22/2024 4:20:00 AM#, #6/22/2024 4:26:00 AM#)
                     Dim night1 = time("Day2OpenTime") - time("Day1CloseTime")
@@ -201,7 +197,6 @@ Public Class RuleTests
                     Pick("Kimberley", form.ClubRadioButton, "Eagles")
                     form.CheckListCheckBox.Checked = True
                     Assert.Null(Print(form))
-                    Dim time = Function(name As String) CDate(Formula(name).Trim("'"c))
                     Dim nights = (time("Day2OpenTime") - time("Day1CloseTime")) + (time("Day3OpenTime") - time("Day2CloseTime"))
                     Assert.True(nights.TotalHours > 24)
                     Assert.Equal(#12/22/2024# + nights, time("Day3DarkHours"))
