@@ -40,7 +40,6 @@ Partial Public Class RaceResults
         ' Passed to the reports as the ClockMayVar formula.
         Dim ClockMaxVar As Integer = Udata.First.SecPerHour
         Dim UName As String = Udata.First.UnionName
-        Dim UAbrev As String = Udata.First.UnionAbrev
 
         ' Clears rows left from the previous click. The combine, league and special sections do
         ' not clear again and depend on this.
@@ -301,7 +300,6 @@ Partial Public Class RaceResults
             'to print ALL Results
 
             PlacesToDisplay = BLRace_SortedByVelocity.Count
-            Dim NoOfRecs As Integer = BLRace_SortedByVelocity.Count
 
             If Val(Me.PlacesToPrintTextBox.Text) <> 0 Then
                 PlacesToDisplay = Val(Me.PlacesToPrintTextBox.Text)

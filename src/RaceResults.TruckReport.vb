@@ -33,8 +33,6 @@ Partial Public Class RaceResults
         Dim UnionInfo = From row In DataSet1.UnionInfo
         ' UnionInfo must hold at least one row; First throws on an empty sequence.
         SecPerHour = UnionInfo.First.SecPerHour
-        Dim UnionName As String = UnionInfo.First.UnionName
-        Dim UnionAbrev As String = UnionInfo.First.UnionAbrev
 
         'get outstanding clubs for pools that have participated
         Dim Clubs = From row In DataSet1.Clubs
@@ -187,7 +185,6 @@ Partial Public Class RaceResults
             TotalMembers = UnionMem
             TotalBirds = UnionBird
             NoOfPlaces = reportsHaveResults.Count
-            Dim NoOfReports = reportsHaveResults.Count
 
             If Val(PlacesToPrintTextBox.Text) <> 0 Then NoOfPlaces = Val(PlacesToPrintTextBox.Text)
 

@@ -20,7 +20,6 @@ Partial Public Class RaceResults
         Me.FormBorderStyle = Windows.Forms.FormBorderStyle.None
         Me.Location = New Point(0, 0)
 
-        Dim drSelectUnionRows As EnumerableRowCollection(Of DataSet1.UnionInfoRow) = From rc As DataSet1.UnionInfoRow In Me.DataSet1.UnionInfo
         ' All level-specific options start hidden. The level handlers show only the options that
         ' apply to the chosen level.
         Label7.Visible = False
