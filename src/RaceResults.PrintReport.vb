@@ -168,14 +168,12 @@ Partial Public Class RaceResults
 
             ' Sums every Participants row of the race with no Year filter, unlike the federation
             ' and combine counts further down, which skip Year "2009".
-            Dim UnionMembers As Integer = (From ParticipantsRow In DataSet1.Participants _
+            MembersNo = (From ParticipantsRow In DataSet1.Participants _
                                             Where ParticipantsRow.RaceName = Me.RaceNameListBox.Text _
                                             Select ParticipantsRow.Members).Sum
-            Dim UnionBirds As Integer = (From ParticipantsRow In DataSet1.Participants _
+            BirdsNo = (From ParticipantsRow In DataSet1.Participants _
                                             Where ParticipantsRow.RaceName = Me.RaceNameListBox.Text _
                                             Select ParticipantsRow.Birds).Sum
-            MembersNo = UnionMembers
-            BirdsNo = UnionBirds
 
             'to print ALL Results
             'no of places to print is 0 on report indicating to print all results
@@ -288,14 +286,12 @@ Partial Public Class RaceResults
                 Exit Sub
             End If
 
-            Dim UnionMembers As Integer = (From ParticipantsRow In DataSet1.Participants _
+            MembersNo = (From ParticipantsRow In DataSet1.Participants _
                                             Where ParticipantsRow.RaceName = Me.RaceNameListBox.Text _
                                             Select ParticipantsRow.Members).Sum
-            Dim UnionBirds As Integer = (From ParticipantsRow In DataSet1.Participants _
+            BirdsNo = (From ParticipantsRow In DataSet1.Participants _
                                             Where ParticipantsRow.RaceName = Me.RaceNameListBox.Text _
                                             Select ParticipantsRow.Birds).Sum
-            MembersNo = UnionMembers
-            BirdsNo = UnionBirds
 
             'to print ALL Results
 
@@ -496,20 +492,18 @@ Partial Public Class RaceResults
             ' Fed "A" of 10 birds and Fed "C" of 5, give BirdsNo 10.
             For Each fedclub As String In Clubs
 
-                Dim FedMembers As Integer = (From ParticipantsRow In DataSet1.Participants _
+                ' MembersNo and BirdsNo start at 0 on each click, so the totals cover this report
+                ' only.
+                MembersNo = MembersNo + (From ParticipantsRow In DataSet1.Participants _
                                             Where ParticipantsRow.RaceName = Me.RaceNameListBox.Text _
                                             And ParticipantsRow.Fed = fedclub _
                                             And ParticipantsRow.Year <> "2009" _
                                             Select ParticipantsRow.Members).Sum
-                Dim FedBirds As Integer = (From ParticipantsRow In DataSet1.Participants _
+                BirdsNo = BirdsNo + (From ParticipantsRow In DataSet1.Participants _
                                             Where ParticipantsRow.RaceName = Me.RaceNameListBox.Text _
                                             And ParticipantsRow.Fed = fedclub _
                                             And ParticipantsRow.Year <> "2009" _
                                             Select ParticipantsRow.Birds).Sum
-                ' MembersNo and BirdsNo start at 0 on each click, so the totals cover this report
-                ' only.
-                MembersNo = MembersNo + FedMembers
-                BirdsNo = BirdsNo + FedBirds
             Next fedclub
 
             'to print ALL
@@ -601,18 +595,16 @@ Partial Public Class RaceResults
 
             For Each fedclub As String In Clubs
 
-                Dim FedMembers As Integer = (From ParticipantsRow In DataSet1.Participants _
+                MembersNo = MembersNo + (From ParticipantsRow In DataSet1.Participants _
                                             Where ParticipantsRow.RaceName = Me.RaceNameListBox.Text _
                                             And ParticipantsRow.Fed = fedclub _
                                             And ParticipantsRow.Year <> "2009" _
                                             Select ParticipantsRow.Members).Sum
-                Dim FedBirds As Integer = (From ParticipantsRow In DataSet1.Participants _
+                BirdsNo = BirdsNo + (From ParticipantsRow In DataSet1.Participants _
                                             Where ParticipantsRow.RaceName = Me.RaceNameListBox.Text _
                                             And ParticipantsRow.Fed = fedclub _
                                             And ParticipantsRow.Year <> "2009" _
                                             Select ParticipantsRow.Birds).Sum
-                MembersNo = MembersNo + FedMembers
-                BirdsNo = BirdsNo + FedBirds
             Next fedclub
 
 
@@ -772,18 +764,16 @@ Partial Public Class RaceResults
 
             For Each fedclub As String In Clubs
 
-                Dim FedMembers As Integer = (From ParticipantsRow In DataSet1.Participants _
+                MembersNo = MembersNo + (From ParticipantsRow In DataSet1.Participants _
                                             Where ParticipantsRow.RaceName = Me.RaceNameListBox.Text _
                                             And ParticipantsRow.Fed = fedclub _
                                             And ParticipantsRow.Year <> "2009" _
                                             Select ParticipantsRow.Members).Sum
-                Dim FedBirds As Integer = (From ParticipantsRow In DataSet1.Participants _
+                BirdsNo = BirdsNo + (From ParticipantsRow In DataSet1.Participants _
                                             Where ParticipantsRow.RaceName = Me.RaceNameListBox.Text _
                                             And ParticipantsRow.Fed = fedclub _
                                             And ParticipantsRow.Year <> "2009" _
                                             Select ParticipantsRow.Birds).Sum
-                MembersNo = MembersNo + FedMembers
-                BirdsNo = BirdsNo + FedBirds
             Next fedclub
 
 
@@ -858,18 +848,16 @@ Partial Public Class RaceResults
 
             For Each fedclub As String In Clubs
 
-                Dim FedMembers As Integer = (From ParticipantsRow In DataSet1.Participants _
+                MembersNo = MembersNo + (From ParticipantsRow In DataSet1.Participants _
                                             Where ParticipantsRow.RaceName = Me.RaceNameListBox.Text _
                                             And ParticipantsRow.Fed = fedclub _
                                             And ParticipantsRow.Year <> "2009" _
                                             Select ParticipantsRow.Members).Sum
-                Dim FedBirds As Integer = (From ParticipantsRow In DataSet1.Participants _
+                BirdsNo = BirdsNo + (From ParticipantsRow In DataSet1.Participants _
                                             Where ParticipantsRow.RaceName = Me.RaceNameListBox.Text _
                                             And ParticipantsRow.Fed = fedclub _
                                             And ParticipantsRow.Year <> "2009" _
                                             Select ParticipantsRow.Birds).Sum
-                MembersNo = MembersNo + FedMembers
-                BirdsNo = BirdsNo + FedBirds
             Next fedclub
 
 
@@ -1048,18 +1036,16 @@ Partial Public Class RaceResults
             ' Participants are matched on Combine1 against club names; Combine2 is never counted.
             For Each CombineClub As String In Clubs
 
-                Dim CombineMembers As Integer = (From ParticipantsRow In DataSet1.Participants _
+                MembersNo = MembersNo + (From ParticipantsRow In DataSet1.Participants _
                                             Where ParticipantsRow.RaceName = Me.RaceNameListBox.Text _
                                             And ParticipantsRow.Combine1 = CombineClub _
                                             And ParticipantsRow.Year <> "2009" _
                                             Select ParticipantsRow.Members).Sum
-                Dim CombineBirds As Integer = (From ParticipantsRow In DataSet1.Participants _
+                BirdsNo = BirdsNo + (From ParticipantsRow In DataSet1.Participants _
                                             Where ParticipantsRow.RaceName = Me.RaceNameListBox.Text _
                                             And ParticipantsRow.Combine1 = CombineClub _
                                             And ParticipantsRow.Year <> "2009" _
                                             Select ParticipantsRow.Birds).Sum
-                MembersNo = MembersNo + CombineMembers
-                BirdsNo = BirdsNo + CombineBirds
             Next CombineClub
 
             'to print ALL
@@ -1132,18 +1118,16 @@ Partial Public Class RaceResults
 
             For Each CombineClub As String In Clubs
 
-                Dim CombineMembers As Integer = (From ParticipantsRow In DataSet1.Participants _
+                MembersNo = MembersNo + (From ParticipantsRow In DataSet1.Participants _
                                             Where ParticipantsRow.RaceName = Me.RaceNameListBox.Text _
                                             And ParticipantsRow.Combine1 = CombineClub _
                                             And ParticipantsRow.Year <> "2009" _
                                             Select ParticipantsRow.Members).Sum
-                Dim CombineBirds As Integer = (From ParticipantsRow In DataSet1.Participants _
+                BirdsNo = BirdsNo + (From ParticipantsRow In DataSet1.Participants _
                                             Where ParticipantsRow.RaceName = Me.RaceNameListBox.Text _
                                             And ParticipantsRow.Combine1 = CombineClub _
                                             And ParticipantsRow.Year <> "2009" _
                                             Select ParticipantsRow.Birds).Sum
-                MembersNo = MembersNo + CombineMembers
-                BirdsNo = BirdsNo + CombineBirds
             Next CombineClub
 
             'to print ALL
@@ -1838,18 +1822,16 @@ Partial Public Class RaceResults
             End If
             'to print ALL
             'no of places to print is 0 on report indicating to print all results
-            Dim ClubMembers As Integer = (From ParticipantsRow In DataSet1.Participants _
+
+            ' Members and birds are counted only for the club chosen in OrganisationComboBox.
+            MembersNo = (From ParticipantsRow In DataSet1.Participants _
                                             Where ParticipantsRow.RaceName = Me.RaceNameListBox.Text _
                                             And ParticipantsRow.Club = OrganisationComboBox.Text _
                                             Select ParticipantsRow.Members).Sum
-            Dim ClubBirds As Integer = (From ParticipantsRow In DataSet1.Participants _
+            BirdsNo = (From ParticipantsRow In DataSet1.Participants _
                                             Where ParticipantsRow.RaceName = Me.RaceNameListBox.Text _
                                             And ParticipantsRow.Club = OrganisationComboBox.Text _
                                             Select ParticipantsRow.Birds).Sum
-
-            ' Members and birds are counted only for the club chosen in OrganisationComboBox.
-            MembersNo = ClubMembers
-            BirdsNo = ClubBirds
             PlacesToDisplay = BLRace_SortedByVelocity.Count
 
             If Val(Me.PlacesToPrintTextBox.Text) <> 0 Then
@@ -1967,16 +1949,14 @@ Partial Public Class RaceResults
             End If
             'to print ALL
             'no of places to print is 0 on report indicating to print all results
-            Dim ClubMembers As Integer = (From ParticipantsRow In DataSet1.Participants _
+            MembersNo = (From ParticipantsRow In DataSet1.Participants _
                                             Where ParticipantsRow.RaceName = Me.RaceNameListBox.Text _
                                             And ParticipantsRow.Club = OrganisationComboBox.Text _
                                             Select ParticipantsRow.Members).Sum
-            Dim ClubBirds As Integer = (From ParticipantsRow In DataSet1.Participants _
+            BirdsNo = (From ParticipantsRow In DataSet1.Participants _
                                             Where ParticipantsRow.RaceName = Me.RaceNameListBox.Text _
                                             And ParticipantsRow.Club = OrganisationComboBox.Text _
                                             Select ParticipantsRow.Birds).Sum
-            MembersNo = ClubMembers
-            BirdsNo = ClubBirds
 
             PlacesToDisplay = ClubRace_SortedByVelocity.Count
 

@@ -182,27 +182,16 @@ Partial Public Class RaceResults
 
     Public Function GetSunRise(ByVal SelDate As Date) As String
 
-        Dim SelYYYY, SelMM, SelDD As Integer
         Dim SunRise As String
-        Dim LongH, LongL As Decimal
-
-        'can use lat and Long values
-        LongH = DarkHoursLocationLat
-        LongL = DarkHoursLocationLong
-
-        'can use supplied Date value passed through object
-        SelDD = SelDate.Day
-        SelMM = SelDate.Month
-        SelYYYY = SelDate.Year
 
         ' 90.8333 degrees is 90 degrees 50 minutes of arc.
         Dim zenith As Double = 90.83333333333333
         Dim to_rad As Double = (Math.PI / 180) '0.017453292519943295
         Dim to_deg As Double = (180 / Math.PI) '57.29577951308232
-        Dim n As Integer = DateSerial(SelYYYY, SelMM, SelDD).DayOfYear
+        Dim n As Integer = SelDate.DayOfYear
 
         'Convert the longitude to an hour value and calculate an approximate time
-        Dim lng_hour As Decimal = LongL / 15
+        Dim lng_hour As Decimal = DarkHoursLocationLong / 15
         ' Example: day 100 at longitude 30 gives lng_hour = 2, so approxT = 100 + (6 - 2) / 24,
         ' about 100.167. The 6 is the rising estimate; GetSunSet uses 18.
         Dim approxT As Decimal = n + ((6 - lng_hour) / 24)
@@ -269,8 +258,8 @@ Partial Public Class RaceResults
         ' outside -1..1 and Math.Acos returns NaN. The NaN then carries through to hrs, and the
         ' conversion to Integer throws OverflowException. Sunrise takes the hour angle as 360
         ' minus the acos result, while GetSunSet uses the acos result directly.
-        cosH = (Math.Cos(zenith * to_rad) - (sinDeclination * Math.Sin(LongH * to_rad))) / _
-               (cosDeclination * Math.Cos(LongH * to_rad))
+        cosH = (Math.Cos(zenith * to_rad) - (sinDeclination * Math.Sin(DarkHoursLocationLat * to_rad))) / _
+               (cosDeclination * Math.Cos(DarkHoursLocationLat * to_rad))
 
         'Finish calculating H
         H = 360 - to_deg * Math.Acos(cosH)
@@ -303,41 +292,30 @@ Partial Public Class RaceResults
         Dim dlh As Double
 
         hrs = Math.Floor(LT)
-        dlh = LT - CInt(hrs)
+        dlh = LT - hrs
 
         ' CInt rounds to the nearest minute, so 59.7 minutes becomes 60. TimeSerial then carries
         ' that into the next hour, e.g. hrs 6 with 60 minutes gives 07:00.
         mins = CInt(dlh * 60)
-        SunRise = TimeSerial(CInt(hrs), CInt(mins), 0)
+        SunRise = TimeSerial(hrs, mins, 0)
 
         ' The time is returned as a string in the current culture's format. SetOverNightDetail
         ' parses it back with TimeValue, so both steps must run under the same culture settings.
-        Return DirectCast(SunRise, String)
+        Return SunRise
 
     End Function
 
     Public Function GetSunSet(ByVal SelDate As Date) As String
 
-        Dim SelYYYY, SelMM, SelDD As Integer
         Dim Sunset As String
-        Dim LongH, LongL As Decimal
-
-        'can use lat and Long values
-        LongH = DarkHoursLocationLat
-        LongL = DarkHoursLocationLong
-
-        'can use supplied Date value passed through object
-        SelDD = SelDate.Day
-        SelMM = SelDate.Month
-        SelYYYY = SelDate.Year
 
         Dim zenith As Double = 90.83333333333333
         Dim to_rad As Double = (Math.PI / 180) '0.017453292519943295
         Dim to_deg As Double = (180 / Math.PI) '57.29577951308232
-        Dim n As Integer = DateSerial(SelYYYY, SelMM, SelDD).DayOfYear
+        Dim n As Integer = SelDate.DayOfYear
 
         'Convert the longitude to an hour value and calculate an approximate time
-        Dim lng_hour As Decimal = LongL / 15
+        Dim lng_hour As Decimal = DarkHoursLocationLong / 15
         ' Uses 18 rather than GetSunRise's 6 as the approximate local hour of setting. Example:
         ' day 100 at longitude 30 gives 100 + 16 / 24, about 100.667.
         Dim approxT As Decimal = n + ((18 - lng_hour) / 24)
@@ -395,8 +373,8 @@ Partial Public Class RaceResults
         Dim H As Double
         ' As in GetSunRise, a cosH outside -1..1 gives NaN here, and the Integer conversion of hrs
         ' throws.
-        cosH = (Math.Cos(zenith * to_rad) - (sinDeclination * Math.Sin(LongH * to_rad))) / _
-               (cosDeclination * Math.Cos(LongH * to_rad))
+        cosH = (Math.Cos(zenith * to_rad) - (sinDeclination * Math.Sin(DarkHoursLocationLat * to_rad))) / _
+               (cosDeclination * Math.Cos(DarkHoursLocationLat * to_rad))
 
         'Finish calculating H
         H = to_deg * Math.Acos(cosH)
@@ -427,44 +405,43 @@ Partial Public Class RaceResults
         Dim dlh As Double
 
         hrs = Math.Floor(LT)
-        dlh = LT - CInt(hrs)
+        dlh = LT - hrs
 
         mins = CInt(dlh * 60)
-        Sunset = TimeSerial(CInt(hrs), CInt(mins), 0)
+        Sunset = TimeSerial(hrs, mins, 0)
 
-        Return DirectCast(Sunset, String)
+        Return Sunset
 
     End Function
 
     Public Function SetOverNightDetail(ByVal RaceDate As Date)
-        Dim Day2CloseTimeS, Day3OpenTimeS, sDay3CalcTime As String
+        Dim Day2CloseTimeS, Day3OpenTimeS As String
         Dim LoftCloseTime, LoftOpenTime As Date
         Dim DarkHoursDay2, DarkHoursDay3 As Long
         Dim sDay2CalcTime As String
-        Dim BirdTypeDate = RaceDate
         ' The CStr and DateValue round trip drops any time of day from RaceDate before whole days
         ' are added.
         Dim BirdNextDay1Date = DateAdd(DateInterval.Day, 1, DateValue(CStr(RaceDate)))  'next day
         Dim BirdNextDay2Date = DateAdd(DateInterval.Day, 2, DateValue(CStr(RaceDate)))  'day after next
-        Dim Day1SunSetTime = GetSunSet(BirdTypeDate)
-        Dim Day2SunRiseTme = GetSunRise(BirdNextDay1Date)    'sunrise of the next day
+        Dim Day1SunSetTime = GetSunSet(RaceDate)
+        Dim Day2SunRiseTime = GetSunRise(BirdNextDay1Date)    'sunrise of the next day
         'close loft at sunset of the race day
-        Day2CloseTimeS = DateValue(CStr(BirdTypeDate)) & " " & TimeValue(Day1SunSetTime)
+        Day2CloseTimeS = DateValue(CStr(RaceDate)) & " " & TimeValue(Day1SunSetTime)
         'open loft at sunrise of the next day
-        Day3OpenTimeS = DateValue(CStr(BirdNextDay1Date)) & " " & TimeValue(Day2SunRiseTme)
+        Day3OpenTimeS = DateValue(CStr(BirdNextDay1Date)) & " " & TimeValue(Day2SunRiseTime)
 
         ' Example: sunset 18:00, sunrise 06:00, and 30 minutes for both settings. The loft closes
         ' at 18:30 and opens at 05:30, which gives 660 dark minutes.
-        LoftCloseTime = DateAdd("n", MinutesAfterSunset, CStr(Day2CloseTimeS))
+        LoftCloseTime = DateAdd("n", MinutesAfterSunset, Day2CloseTimeS)
 
-        LoftOpenTime = DateAdd("n", -(MinutesBeforeSunrise), CStr(Day3OpenTimeS))
+        LoftOpenTime = DateAdd("n", -(MinutesBeforeSunrise), Day3OpenTimeS)
 
         'OPEN - CLOSE = DARK HOURS MINUTES
         DarkHoursDay2 = DateDiff("n", LoftCloseTime, LoftOpenTime)
 
         ' TimeSerial carries the minutes into hours, so 660 becomes 11:00. The result is a Date
         ' whose date part is the race day and whose time part holds the duration.
-        sDay2CalcTime = DateValue(CStr(BirdTypeDate)) & " " & _
+        sDay2CalcTime = DateValue(CStr(RaceDate)) & " " & _
                         TimeValue(TimeSerial(0, DarkHoursDay2, 0))
 
         Day1CloseTime = LoftCloseTime
@@ -472,28 +449,26 @@ Partial Public Class RaceResults
         Day2DarkHours = CDate(sDay2CalcTime)  'Day 2 Dark Hours
 
         'take into account the SS and SR from Day2 to Day3 for Dark hours
-        Dim Day2SnSetTime = GetSunSet(BirdNextDay1Date)
-        Dim Day3SnRseTme = GetSunRise(BirdNextDay2Date)   'sunrise of the day after next
+        Dim Day2SunSetTime = GetSunSet(BirdNextDay1Date)
+        Dim Day3SunRiseTime = GetSunRise(BirdNextDay2Date)   'sunrise of the day after next
         'close loft at sunset of the next day
-        Day2CloseTimeS = DateValue(CStr(BirdNextDay1Date)) & " " & TimeValue(Day2SnSetTime)
+        Day2CloseTimeS = DateValue(CStr(BirdNextDay1Date)) & " " & TimeValue(Day2SunSetTime)
         'open loft at sunrise of the day after next
-        Day3OpenTimeS = DateValue(CStr(BirdNextDay2Date)) & " " & TimeValue(Day3SnRseTme)
+        Day3OpenTimeS = DateValue(CStr(BirdNextDay2Date)) & " " & TimeValue(Day3SunRiseTime)
 
-        LoftCloseTime = DateAdd("n", MinutesAfterSunset, CStr(Day2CloseTimeS))
+        LoftCloseTime = DateAdd("n", MinutesAfterSunset, Day2CloseTimeS)
 
-        LoftOpenTime = DateAdd("n", -(MinutesBeforeSunrise), CStr(Day3OpenTimeS))
+        LoftOpenTime = DateAdd("n", -(MinutesBeforeSunrise), Day3OpenTimeS)
 
         'OPEN - CLOSE = DARK HOURS MINUTES, added to the Day 2 dark minutes
         DarkHoursDay3 = DateDiff("n", LoftCloseTime, LoftOpenTime) + DarkHoursDay2
 
+        Day2CloseTime = LoftCloseTime
+        Day3OpenTime = LoftOpenTime
         ' The total is cumulative over both nights. The minutes are added to the next day's date,
         ' so from 1440 minutes upward the whole days carry into the date: 25 hours is stored as
         ' 01:00 on the day after.
-        sDay3CalcTime = CStr(DateAdd(DateInterval.Minute, DarkHoursDay3, DateValue(CStr(BirdNextDay1Date))))
-
-        Day2CloseTime = LoftCloseTime
-        Day3OpenTime = LoftOpenTime
-        Day3DarkHours = CDate(sDay3CalcTime)
+        Day3DarkHours = DateAdd(DateInterval.Minute, DarkHoursDay3, DateValue(CStr(BirdNextDay1Date)))
         ' Results are passed back only through the six Day fields. The return value is always
         ' Nothing.
         Return Nothing

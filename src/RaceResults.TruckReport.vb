@@ -60,16 +60,14 @@ Partial Public Class RaceResults
 
 
             For Each row In Clubs
-                With row
-                    If ClubPartList.Contains(row.ClubName) = False Then
-                        Dim ParticipantBird = From Race In DataSet1.Participants Where Race.ClubName = row.ClubName
-                        If ParticipantBird.Count = 0 Then
-                            Outclubs = Outclubs & row.ClubName & "  -  "
-                        ElseIf ParticipantBird.First.Members <> 0 And ParticipantBird.First.Birds <> 0 Then
-                            Outclubs = Outclubs & row.ClubName & "  -  "
-                        End If
+                If ClubPartList.Contains(row.ClubName) = False Then
+                    Dim ParticipantBird = From Race In DataSet1.Participants Where Race.ClubName = row.ClubName
+                    If ParticipantBird.Count = 0 Then
+                        Outclubs = Outclubs & row.ClubName & "  -  "
+                    ElseIf ParticipantBird.First.Members <> 0 And ParticipantBird.First.Birds <> 0 Then
+                        Outclubs = Outclubs & row.ClubName & "  -  "
                     End If
-                End With
+                End If
             Next
 
             If Outclubs <> "" Then
@@ -94,11 +92,8 @@ Partial Public Class RaceResults
 
             ' Union totals come from Participants rows filed under the organisation's own name as
             ' ClubName. They replace the totals rather than add to them.
-            Dim UnionMem = (From row In DataSet1.Participants Where row.ClubName = OrganisationComboBox.Text Select row.Members).Sum
-            Dim UnionBird = (From row In DataSet1.Participants Where row.ClubName = OrganisationComboBox.Text Select row.Birds).Sum
-
-            TotalMembers = UnionMem
-            TotalBirds = UnionBird
+            TotalMembers = (From row In DataSet1.Participants Where row.ClubName = OrganisationComboBox.Text Select row.Members).Sum
+            TotalBirds = (From row In DataSet1.Participants Where row.ClubName = OrganisationComboBox.Text Select row.Birds).Sum
 
 
             NoOfPlaces = reportsHaveResults.Count
@@ -122,20 +117,17 @@ Partial Public Class RaceResults
                 row.Position = position
             Next
 
-            Dim scheme = (From item In DataSet1.TempRaceResults Select SchemeName = item.Scheme Distinct)
+            Dim schemes = (From item In DataSet1.TempRaceResults Select SchemeName = item.Scheme Distinct)
 
             ' MemBird is the 1-based rank of a row within its own Scheme, in position order.
             ' Schemes A, B, A give MemBird 1, 1, 2.
-            For Each row1 In scheme
-                Dim SectionRaceName = row1
-                With SectionRaceName
-                    Dim byscheme = From row In DataSet1.TempRaceResults Where row.Scheme = SectionRaceName
-                    Dim schemePosition = 0
-                    For Each row In byscheme
-                        schemePosition = schemePosition + 1
-                        row.MemBird = schemePosition
-                    Next
-                End With
+            For Each schemeName In schemes
+                Dim byscheme = From row In DataSet1.TempRaceResults Where row.Scheme = schemeName
+                Dim schemePosition = 0
+                For Each row In byscheme
+                    schemePosition = schemePosition + 1
+                    row.MemBird = schemePosition
+                Next
             Next
 
         End If
@@ -149,16 +141,14 @@ Partial Public Class RaceResults
 
 
             For Each row In Clubs
-                With row
-                    If ClubPartList.Contains(row.ClubName) = False Then
-                        Dim ParticipantBird = From Race In DataSet1.Participants Where Race.ClubName = row.ClubName
-                        If ParticipantBird.Count = 0 Then
-                            Outclubs = Outclubs & row.ClubName & "  -  "
-                        ElseIf ParticipantBird.First.Members <> 0 And ParticipantBird.First.Birds <> 0 Then
-                            Outclubs = Outclubs & row.ClubName & "  -  "
-                        End If
+                If ClubPartList.Contains(row.ClubName) = False Then
+                    Dim ParticipantBird = From Race In DataSet1.Participants Where Race.ClubName = row.ClubName
+                    If ParticipantBird.Count = 0 Then
+                        Outclubs = Outclubs & row.ClubName & "  -  "
+                    ElseIf ParticipantBird.First.Members <> 0 And ParticipantBird.First.Birds <> 0 Then
+                        Outclubs = Outclubs & row.ClubName & "  -  "
                     End If
-                End With
+                End If
             Next
 
             If Outclubs <> "" Then
@@ -177,13 +167,8 @@ Partial Public Class RaceResults
                 Exit Sub
             End If
 
-
-            Dim UnionMem = (From row In DataSet1.Participants Where row.ClubName = OrganisationComboBox.Text Select row.Members).Sum
-            Dim UnionBird = (From row In DataSet1.Participants Where row.ClubName = OrganisationComboBox.Text Select row.Birds).Sum
-
-
-            TotalMembers = UnionMem
-            TotalBirds = UnionBird
+            TotalMembers = (From row In DataSet1.Participants Where row.ClubName = OrganisationComboBox.Text Select row.Members).Sum
+            TotalBirds = (From row In DataSet1.Participants Where row.ClubName = OrganisationComboBox.Text Select row.Birds).Sum
             NoOfPlaces = reportsHaveResults.Count
 
             If Val(PlacesToPrintTextBox.Text) <> 0 Then NoOfPlaces = Val(PlacesToPrintTextBox.Text)
@@ -302,18 +287,15 @@ Partial Public Class RaceResults
 
             ' Numbering runs after the heading and the below-board rows are added, so those rows
             ' also get a MemBird within their scheme.
-            Dim scheme = (From item In DataSet1.TempRaceResults Select SchemeName = item.Scheme Distinct)
+            Dim schemes = (From item In DataSet1.TempRaceResults Select SchemeName = item.Scheme Distinct)
 
-            For Each row1 In scheme
-                Dim SectionRaceName = row1
-                With SectionRaceName
-                    Dim byscheme = From row In DataSet1.TempRaceResults Where row.Scheme = SectionRaceName
-                    Dim schemePosition = 0
-                    For Each row In byscheme
-                        schemePosition = schemePosition + 1
-                        row.MemBird = schemePosition
-                    Next
-                End With
+            For Each schemeName In schemes
+                Dim byscheme = From row In DataSet1.TempRaceResults Where row.Scheme = schemeName
+                Dim schemePosition = 0
+                For Each row In byscheme
+                    schemePosition = schemePosition + 1
+                    row.MemBird = schemePosition
+                Next
             Next
 
         End If
@@ -338,14 +320,9 @@ Partial Public Class RaceResults
             Dim fedList = (From row In DataSet1.Clubs Where row.UnionName = OrganisationComboBox.Text Select row.ClubName)
 
             For Each row In fedList
-                With row
-                    Dim mem1 = (From row1 In DataSet1.Participants Where row1.ClubName = row And row1.UnionName = OrganisationComboBox.Text Select row1.Members).Sum
-                    Dim bird1 = (From row1 In DataSet1.Participants Where row1.ClubName = row And row1.UnionName = OrganisationComboBox.Text Select row1.Birds).Sum
-
-                    ' Unlike the union branch, totals accumulate club by club.
-                    TotalMembers = TotalMembers + mem1
-                    TotalBirds = TotalBirds + bird1
-                End With
+                ' Unlike the union branch, totals accumulate club by club.
+                TotalMembers = TotalMembers + (From row1 In DataSet1.Participants Where row1.ClubName = row And row1.UnionName = OrganisationComboBox.Text Select row1.Members).Sum
+                TotalBirds = TotalBirds + (From row1 In DataSet1.Participants Where row1.ClubName = row And row1.UnionName = OrganisationComboBox.Text Select row1.Birds).Sum
             Next
 
             NoOfPlaces = reportsHaveResults.Count
@@ -362,18 +339,15 @@ Partial Public Class RaceResults
                 row.Position = position
             Next
 
-            Dim scheme = (From row In DataSet1.TempRaceResults Select SchemeName = row.Scheme Distinct)
+            Dim schemes = (From row In DataSet1.TempRaceResults Select SchemeName = row.Scheme Distinct)
 
-            For Each row1 In scheme
-                Dim SectionRaceName = row1
-                With SectionRaceName
-                    Dim byscheme = From row In DataSet1.TempRaceResults Where row.Scheme = SectionRaceName
-                    Dim schemePosition = 0
-                    For Each row In byscheme
-                        schemePosition = schemePosition + 1
-                        row.MemBird = schemePosition
-                    Next
-                End With
+            For Each schemeName In schemes
+                Dim byscheme = From row In DataSet1.TempRaceResults Where row.Scheme = schemeName
+                Dim schemePosition = 0
+                For Each row In byscheme
+                    schemePosition = schemePosition + 1
+                    row.MemBird = schemePosition
+                Next
             Next
         End If
 
@@ -394,13 +368,8 @@ Partial Public Class RaceResults
             Dim fedList = (From row In DataSet1.Clubs Where row.UnionName = OrganisationComboBox.Text Select row.ClubName)
 
             For Each row In fedList
-                With row
-                    Dim mem1 = (From row1 In DataSet1.Participants Where row1.ClubName = row And row1.UnionName = OrganisationComboBox.Text Select row1.Members).Sum
-                    Dim bird1 = (From row1 In DataSet1.Participants Where row1.ClubName = row And row1.UnionName = OrganisationComboBox.Text Select row1.Birds).Sum
-
-                    TotalMembers = TotalMembers + mem1
-                    TotalBirds = TotalBirds + bird1
-                End With
+                TotalMembers = TotalMembers + (From row1 In DataSet1.Participants Where row1.ClubName = row And row1.UnionName = OrganisationComboBox.Text Select row1.Members).Sum
+                TotalBirds = TotalBirds + (From row1 In DataSet1.Participants Where row1.ClubName = row And row1.UnionName = OrganisationComboBox.Text Select row1.Birds).Sum
             Next
 
             NoOfPlaces = reportsHaveResults.Count
@@ -508,18 +477,15 @@ Partial Public Class RaceResults
                 End If
             Next
 
-            Dim scheme = (From item In DataSet1.TempRaceResults Select SchemeName = item.Scheme Distinct)
+            Dim schemes = (From item In DataSet1.TempRaceResults Select SchemeName = item.Scheme Distinct)
 
-            For Each row1 In scheme
-                Dim SectionRaceName = row1
-                With SectionRaceName
-                    Dim byscheme = From row In DataSet1.TempRaceResults Where row.Scheme = SectionRaceName
-                    Dim schemePosition = 0
-                    For Each row In byscheme
-                        schemePosition = schemePosition + 1
-                        row.MemBird = schemePosition
-                    Next
-                End With
+            For Each schemeName In schemes
+                Dim byscheme = From row In DataSet1.TempRaceResults Where row.Scheme = schemeName
+                Dim schemePosition = 0
+                For Each row In byscheme
+                    schemePosition = schemePosition + 1
+                    row.MemBird = schemePosition
+                Next
             Next
         End If
 
@@ -538,13 +504,8 @@ Partial Public Class RaceResults
 
             Dim combList = (From row In DataSet1.Clubs Where row.UnionName = OrganisationComboBox.Text Select row.ClubName)
             For Each row In combList
-                With row
-                    Dim mem1 = (From row1 In DataSet1.Participants Where row1.ClubName = row And row1.UnionName = OrganisationComboBox.Text Select row1.Members).Sum
-                    Dim bird1 = (From row1 In DataSet1.Participants Where row1.ClubName = row And row1.UnionName = OrganisationComboBox.Text Select row1.Birds).Sum
-
-                    TotalMembers = TotalMembers + mem1
-                    TotalBirds = TotalBirds + bird1
-                End With
+                TotalMembers = TotalMembers + (From row1 In DataSet1.Participants Where row1.ClubName = row And row1.UnionName = OrganisationComboBox.Text Select row1.Members).Sum
+                TotalBirds = TotalBirds + (From row1 In DataSet1.Participants Where row1.ClubName = row And row1.UnionName = OrganisationComboBox.Text Select row1.Birds).Sum
             Next
             NoOfPlaces = reportsHaveResults.Count
 
@@ -559,18 +520,15 @@ Partial Public Class RaceResults
                 row.Position = position
             Next
 
-            Dim scheme = (From row In DataSet1.TempRaceResults Select SchemeName = row.Scheme Distinct)
+            Dim schemes = (From row In DataSet1.TempRaceResults Select SchemeName = row.Scheme Distinct)
 
-            For Each row1 In scheme
-                Dim SectionRaceName = row1
-                With SectionRaceName
-                    Dim byscheme = From row In DataSet1.TempRaceResults Where row.Scheme = SectionRaceName
-                    Dim schemePosition = 0
-                    For Each row In byscheme
-                        schemePosition = schemePosition + 1
-                        row.MemBird = schemePosition
-                    Next
-                End With
+            For Each schemeName In schemes
+                Dim byscheme = From row In DataSet1.TempRaceResults Where row.Scheme = schemeName
+                Dim schemePosition = 0
+                For Each row In byscheme
+                    schemePosition = schemePosition + 1
+                    row.MemBird = schemePosition
+                Next
             Next
         End If
 
@@ -822,13 +780,10 @@ Partial Public Class RaceResults
                 Exit Sub
             End If
 
-            Dim UnionMem = (From row In DataSet1.Participants Where row.ClubName = OrganisationComboBox.Text _
+            TotalMembers = (From row In DataSet1.Participants Where row.ClubName = OrganisationComboBox.Text _
                             Select row.Members).Sum
-            Dim UnionBird = (From row In DataSet1.Participants Where row.ClubName = OrganisationComboBox.Text _
+            TotalBirds = (From row In DataSet1.Participants Where row.ClubName = OrganisationComboBox.Text _
                              Select row.Birds).Sum
-
-            TotalMembers = UnionMem
-            TotalBirds = UnionBird
 
             NoOfPlaces = reportsHaveResults.Count
 
