@@ -1890,8 +1890,8 @@ Partial Public Class RaceResults
                     If ClubRadioButton.Checked = True Then
                         ' First throws InvalidOperationException if OrganisationComboBox.Text
                         ' matches no ClubName. The club's full name is shown as the title.
-                        Dim ClubName = (From ClubsRow In DataSet1.Clubs Where ClubsRow.ClubName = OrganisationComboBox.Text).First
-                        ClubRaceResultRprt.DataDefinition.FormulaFields("OrgName").Text = "'" & ClubName.ClubFullName.Replace("'", "''") & "'"
+                        Dim ClubRow = (From ClubsRow In DataSet1.Clubs Where ClubsRow.ClubName = OrganisationComboBox.Text).First
+                        ClubRaceResultRprt.DataDefinition.FormulaFields("OrgName").Text = "'" & ClubRow.ClubFullName.Replace("'", "''") & "'"
                     Else
                         ClubRaceResultRprt.DataDefinition.FormulaFields("OrgName").Text = "'" & OrganisationComboBox.Text.ToUpper.Replace("'", "''") & "'"
                     End If
@@ -1906,8 +1906,8 @@ Partial Public Class RaceResults
 
                     ClubRaceResultsRprtLandscape.SetDataSource(DataSet1)
                     If ClubRadioButton.Checked = True Then
-                        Dim ClubName = (From ClubsRow In DataSet1.Clubs Where ClubsRow.ClubName = OrganisationComboBox.Text).First
-                        ClubRaceResultsRprtLandscape.DataDefinition.FormulaFields("OrgName").Text = "'" & ClubName.ClubFullName.Replace("'", "''") & "'"
+                        Dim ClubRow = (From ClubsRow In DataSet1.Clubs Where ClubsRow.ClubName = OrganisationComboBox.Text).First
+                        ClubRaceResultsRprtLandscape.DataDefinition.FormulaFields("OrgName").Text = "'" & ClubRow.ClubFullName.Replace("'", "''") & "'"
                     Else
                         ClubRaceResultsRprtLandscape.DataDefinition.FormulaFields("OrgName").Text = "'" & OrganisationComboBox.Text.ToUpper.Replace("'", "''") & "'"
                     End If
@@ -2010,10 +2010,10 @@ Partial Public Class RaceResults
 
 
                     If ClubRadioButton.Checked = True Then
-                        Dim ClubName = (From ClubsRow In DataSet1.Clubs Where ClubsRow.ClubName = OrganisationComboBox.Text).First
+                        Dim ClubRow = (From ClubsRow In DataSet1.Clubs Where ClubsRow.ClubName = OrganisationComboBox.Text).First
                         ' The portrait title adds the scheme text; the landscape title below does
                         ' not.
-                        ClubRaceResultRprt.DataDefinition.FormulaFields("OrgName").Text = "'" & (ClubName.ClubFullName & " - " & SchemeComboBox.Text).Replace("'", "''") & "'"
+                        ClubRaceResultRprt.DataDefinition.FormulaFields("OrgName").Text = "'" & (ClubRow.ClubFullName & " - " & SchemeComboBox.Text).Replace("'", "''") & "'"
                     Else
                         ClubRaceResultRprt.DataDefinition.FormulaFields("OrgName").Text = "'" & OrganisationComboBox.Text.ToUpper.Replace("'", "''") & "'"
                     End If
@@ -2029,8 +2029,8 @@ Partial Public Class RaceResults
                     ClubRaceResultsRprtLandscape.SetDataSource(DataSet1)
 
                     If ClubRadioButton.Checked = True Then
-                        Dim ClubName = (From ClubsRow In DataSet1.Clubs Where ClubsRow.ClubName = OrganisationComboBox.Text).First
-                        ClubRaceResultsRprtLandscape.DataDefinition.FormulaFields("OrgName").Text = "'" & ClubName.ClubFullName.Replace("'", "''") & "'"
+                        Dim ClubRow = (From ClubsRow In DataSet1.Clubs Where ClubsRow.ClubName = OrganisationComboBox.Text).First
+                        ClubRaceResultsRprtLandscape.DataDefinition.FormulaFields("OrgName").Text = "'" & ClubRow.ClubFullName.Replace("'", "''") & "'"
                     Else
                         ClubRaceResultsRprtLandscape.DataDefinition.FormulaFields("OrgName").Text = "'" & OrganisationComboBox.Text.ToUpper.Replace("'", "''") & "'"
                     End If

@@ -13,17 +13,17 @@ Partial Public Class RaceResults
         If Sp1RadioButton.Checked Then
             ' Unions are added before federations, so the combo box always lists all union names
             ' first.
-            Dim DistinctUnionRows = From UnionInfo In DataSet1.UnionInfo _
+            Dim UnionRows = From UnionInfo In DataSet1.UnionInfo _
                           Select UnionInfo
 
-            Dim DistinctFedRows = From federations In DataSet1.Federations _
+            Dim FedRows = From federations In DataSet1.Federations _
                           Select federations
 
             OrganisationComboBox.Items.Clear()
-            For Each unionrow In DistinctUnionRows
+            For Each unionrow In UnionRows
                 OrganisationComboBox.Items.Add(unionrow.UnionName)
             Next
-            For Each fedrow In DistinctFedRows
+            For Each fedrow In FedRows
                 OrganisationComboBox.Items.Add(fedrow.FedName)
             Next
             Label7.Visible = False
@@ -38,17 +38,17 @@ Partial Public Class RaceResults
     Private Sub Sp2RadioButton_CheckedChanged(ByVal sender As System.Object, _
     ByVal e As System.EventArgs) Handles Sp2RadioButton.CheckedChanged
         If Sp2RadioButton.Checked Then
-            Dim DistinctUnionRows = From UnionInfo In DataSet1.UnionInfo _
+            Dim UnionRows = From UnionInfo In DataSet1.UnionInfo _
                           Select UnionInfo
 
-            Dim DistinctFedRows = From federations In DataSet1.Federations _
+            Dim FedRows = From federations In DataSet1.Federations _
                           Select federations
 
             OrganisationComboBox.Items.Clear()
-            For Each unionrow In DistinctUnionRows
+            For Each unionrow In UnionRows
                 OrganisationComboBox.Items.Add(unionrow.UnionName)
             Next
-            For Each fedrow In DistinctFedRows
+            For Each fedrow In FedRows
                 OrganisationComboBox.Items.Add(fedrow.FedName)
             Next
             Label7.Visible = False
@@ -61,17 +61,17 @@ Partial Public Class RaceResults
     Private Sub Sp3RadioButton_CheckedChanged(ByVal sender As System.Object, _
     ByVal e As System.EventArgs) Handles Sp3RadioButton.CheckedChanged
         If Sp3RadioButton.Checked Then
-            Dim DistinctUnionRows = From UnionInfo In DataSet1.UnionInfo _
+            Dim UnionRows = From UnionInfo In DataSet1.UnionInfo _
                           Select UnionInfo
 
-            Dim DistinctFedRows = From federations In DataSet1.Federations _
+            Dim FedRows = From federations In DataSet1.Federations _
                           Select federations
 
             OrganisationComboBox.Items.Clear()
-            For Each unionrow In DistinctUnionRows
+            For Each unionrow In UnionRows
                 OrganisationComboBox.Items.Add(unionrow.UnionName)
             Next
-            For Each fedrow In DistinctFedRows
+            For Each fedrow In FedRows
                 OrganisationComboBox.Items.Add(fedrow.FedName)
             Next
             Label7.Visible = False
@@ -84,17 +84,17 @@ Partial Public Class RaceResults
     Private Sub Sp4RadioButton_CheckedChanged(ByVal sender As System.Object, _
     ByVal e As System.EventArgs) Handles Sp4RadioButton.CheckedChanged
         If Sp4RadioButton.Checked Then
-            Dim DistinctUnionRows = From UnionInfo In DataSet1.UnionInfo _
+            Dim UnionRows = From UnionInfo In DataSet1.UnionInfo _
                           Select UnionInfo
 
-            Dim DistinctFedRows = From federations In DataSet1.Federations _
+            Dim FedRows = From federations In DataSet1.Federations _
                           Select federations
 
             OrganisationComboBox.Items.Clear()
-            For Each unionrow In DistinctUnionRows
+            For Each unionrow In UnionRows
                 OrganisationComboBox.Items.Add(unionrow.UnionName)
             Next
-            For Each fedrow In DistinctFedRows
+            For Each fedrow In FedRows
                 OrganisationComboBox.Items.Add(fedrow.FedName)
             Next
             Label7.Visible = False
@@ -108,11 +108,11 @@ Partial Public Class RaceResults
     ByVal e As System.EventArgs) Handles ClubSpRadioButton.CheckedChanged
         If ClubSpRadioButton.Checked Then
             ' Club specials list clubs only, with no unions or federations.
-            Dim DistinctClubRows = From clubs In DataSet1.Clubs _
+            Dim ClubRows = From clubs In DataSet1.Clubs _
                           Select clubs
 
             OrganisationComboBox.Items.Clear()
-            For Each clubrow In DistinctClubRows
+            For Each clubrow In ClubRows
                 OrganisationComboBox.Items.Add(clubrow.ClubName)
             Next
 
@@ -206,8 +206,8 @@ Partial Public Class RaceResults
 
         'Calculate the sun's true longitude
         Dim L As Double
-        Dim LQI As Double
-        Dim LQtr As Double
+        Dim LQuadrant As Double
+        Dim RAQuadrant As Double
 
         L = M + (1.916 * Math.Sin(M * to_rad)) + (0.02 * Math.Sin(2 * M * to_rad)) + 282.634
         'NOTE: the value for L must be in the range 0 - 360
@@ -234,13 +234,13 @@ Partial Public Class RaceResults
         End If
 
         'Some adjustments
-        'Qadrant of L
-        LQI = Math.Floor(L / (90)) * 90
-        'Qadrant of RA
-        LQtr = Math.Floor(RA / (90)) * 90
+        'Quadrant of L
+        LQuadrant = Math.Floor(L / (90)) * 90
+        'Quadrant of RA
+        RAQuadrant = Math.Floor(RA / (90)) * 90
         ' Atan loses the quadrant, so RA is moved into the same 90 degree quadrant as L. Example:
-        ' L = 200 gives Atan of about 18.46, LQI = 180 and LQtr = 0, so RA becomes about 198.46.
-        RA = RA + (LQI - LQtr)
+        ' L = 200 gives Atan of about 18.46, LQuadrant = 180 and RAQuadrant = 0, so RA becomes about 198.46.
+        RA = RA + (LQuadrant - RAQuadrant)
 
         'convert right ascension into hours
         RA = RA / 15
@@ -330,8 +330,8 @@ Partial Public Class RaceResults
 
         'Calculate the sun's true longitude
         Dim L As Double
-        Dim LQI As Double
-        Dim LQtr As Double
+        Dim LQuadrant As Double
+        Dim RAQuadrant As Double
 
         L = M + (1.916 * Math.Sin(M * to_rad)) + (0.02 * Math.Sin(2 * M * to_rad)) + 282.634
 
@@ -353,11 +353,11 @@ Partial Public Class RaceResults
         End If
 
         'Some adjustments
-        'Qadrant of L
-        LQI = Math.Floor(L / (90)) * 90
-        'Qadrant of RA
-        LQtr = Math.Floor(RA / (90)) * 90
-        RA = RA + (LQI - LQtr)
+        'Quadrant of L
+        LQuadrant = Math.Floor(L / (90)) * 90
+        'Quadrant of RA
+        RAQuadrant = Math.Floor(RA / (90)) * 90
+        RA = RA + (LQuadrant - RAQuadrant)
 
         'convert right ascension into hours
         RA = RA / 15
@@ -479,11 +479,11 @@ Partial Public Class RaceResults
     ByVal e As System.EventArgs) Handles FedRadioButton.CheckedChanged
 
         If FedRadioButton.Checked Then
-            Dim DistinctFedRows = From federations In DataSet1.Federations _
+            Dim FedRows = From federations In DataSet1.Federations _
                                   Select federations
 
             OrganisationComboBox.Items.Clear()
-            For Each fedrow In DistinctFedRows
+            For Each fedrow In FedRows
                 OrganisationComboBox.Items.Add(fedrow.FedName)
             Next
 

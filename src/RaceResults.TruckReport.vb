@@ -61,7 +61,7 @@ Partial Public Class RaceResults
 
             For Each row In Clubs
                 If ClubPartList.Contains(row.ClubName) = False Then
-                    Dim ParticipantBird = From Race In DataSet1.Participants Where Race.ClubName = row.ClubName
+                    Dim ParticipantBird = From participant In DataSet1.Participants Where participant.ClubName = row.ClubName
                     If ParticipantBird.Count = 0 Then
                         Outclubs = Outclubs & row.ClubName & "  -  "
                     ElseIf ParticipantBird.First.Members <> 0 And ParticipantBird.First.Birds <> 0 Then
@@ -80,12 +80,12 @@ Partial Public Class RaceResults
 
             ' The query is deferred, so Count, Take and First each run it again over RaceResults.
             ' Sorting by velocity descending is what makes First the winner.
-            Dim reportsHaveResults = (From row In DataSet1.RaceResults Where row.UnionName = OrganisationComboBox.Text _
+            Dim rankedResults = (From row In DataSet1.RaceResults Where row.UnionName = OrganisationComboBox.Text _
                                       Select row Order By row.Velocity Descending)
 
             'race results get
 
-            If reportsHaveResults.Count = 0 Then
+            If rankedResults.Count = 0 Then
                 MsgBox("No Results For Selection", MsgBoxStyle.Information)
                 Exit Sub
             End If
@@ -96,17 +96,17 @@ Partial Public Class RaceResults
             TotalBirds = (From row In DataSet1.Participants Where row.ClubName = OrganisationComboBox.Text Select row.Birds).Sum
 
 
-            NoOfPlaces = reportsHaveResults.Count
+            NoOfPlaces = rankedResults.Count
 
             ' Val reads the leading number and gives 0 for blank or non-numeric text, so an empty
             ' box prints every result. A figure above the result count just takes them all.
             If Val(PlacesToPrintTextBox.Text) <> 0 Then NoOfPlaces = Val(PlacesToPrintTextBox.Text)
 
             ' Take cuts the list to the places to print; rows are appended in velocity order.
-            reportsHaveResults.Take(NoOfPlaces).CopyToDataTable(DataSet1.TempRaceResults, LoadOption.PreserveChanges)
+            rankedResults.Take(NoOfPlaces).CopyToDataTable(DataSet1.TempRaceResults, LoadOption.PreserveChanges)
 
             ' The best velocity is taken from the whole field, before the places cut.
-            Velocity = reportsHaveResults.First.Velocity
+            Velocity = rankedResults.First.Velocity
 
             Dim position As Integer = 0
 
@@ -142,7 +142,7 @@ Partial Public Class RaceResults
 
             For Each row In Clubs
                 If ClubPartList.Contains(row.ClubName) = False Then
-                    Dim ParticipantBird = From Race In DataSet1.Participants Where Race.ClubName = row.ClubName
+                    Dim ParticipantBird = From participant In DataSet1.Participants Where participant.ClubName = row.ClubName
                     If ParticipantBird.Count = 0 Then
                         Outclubs = Outclubs & row.ClubName & "  -  "
                     ElseIf ParticipantBird.First.Members <> 0 And ParticipantBird.First.Birds <> 0 Then
@@ -157,25 +157,25 @@ Partial Public Class RaceResults
                 Outclubs = ""
             End If
 
-            Dim reportsHaveResults = (From row In DataSet1.RaceResults Where row.UnionName = OrganisationComboBox.Text _
+            Dim rankedResults = (From row In DataSet1.RaceResults Where row.UnionName = OrganisationComboBox.Text _
                                       Select row Order By row.Velocity Descending)
 
             'race results get
 
-            If reportsHaveResults.Count = 0 Then
+            If rankedResults.Count = 0 Then
                 MsgBox("No Results For Selection2", MsgBoxStyle.Information)
                 Exit Sub
             End If
 
             TotalMembers = (From row In DataSet1.Participants Where row.ClubName = OrganisationComboBox.Text Select row.Members).Sum
             TotalBirds = (From row In DataSet1.Participants Where row.ClubName = OrganisationComboBox.Text Select row.Birds).Sum
-            NoOfPlaces = reportsHaveResults.Count
+            NoOfPlaces = rankedResults.Count
 
             If Val(PlacesToPrintTextBox.Text) <> 0 Then NoOfPlaces = Val(PlacesToPrintTextBox.Text)
 
-            reportsHaveResults.CopyToDataTable(DataSet1.TempRaceResultsNoBoard, LoadOption.PreserveChanges)
+            rankedResults.CopyToDataTable(DataSet1.TempRaceResultsNoBoard, LoadOption.PreserveChanges)
 
-            Velocity = reportsHaveResults.First.Velocity
+            Velocity = rankedResults.First.Velocity
 
             Dim position As Integer = 0
 
@@ -305,12 +305,12 @@ Partial Public Class RaceResults
             DataSet1.TempRaceResults.Clear()
             DataSet1.TempRaceResultsNoBoard.Clear()
 
-            Dim reportsHaveResults = (From row In DataSet1.RaceResults Where row.UnionName = OrganisationComboBox.Text _
+            Dim rankedResults = (From row In DataSet1.RaceResults Where row.UnionName = OrganisationComboBox.Text _
                                       Select row Order By row.Velocity Descending)
 
             'race results get
 
-            If reportsHaveResults.Count = 0 Then
+            If rankedResults.Count = 0 Then
                 MsgBox("No Results For Selection", MsgBoxStyle.Information)
                 Exit Sub
             End If
@@ -325,12 +325,12 @@ Partial Public Class RaceResults
                 TotalBirds = TotalBirds + (From row1 In DataSet1.Participants Where row1.ClubName = row And row1.UnionName = OrganisationComboBox.Text Select row1.Birds).Sum
             Next
 
-            NoOfPlaces = reportsHaveResults.Count
+            NoOfPlaces = rankedResults.Count
 
             If Val(PlacesToPrintTextBox.Text) <> 0 Then NoOfPlaces = Val(PlacesToPrintTextBox.Text)
 
-            reportsHaveResults.Take(NoOfPlaces).CopyToDataTable(DataSet1.TempRaceResults, LoadOption.PreserveChanges)
-            Velocity = reportsHaveResults.First.Velocity
+            rankedResults.Take(NoOfPlaces).CopyToDataTable(DataSet1.TempRaceResults, LoadOption.PreserveChanges)
+            Velocity = rankedResults.First.Velocity
 
             Dim position As Integer = 0
 
@@ -355,12 +355,12 @@ Partial Public Class RaceResults
             DataSet1.TempRaceResults.Clear()
             DataSet1.TempRaceResultsNoBoard.Clear()
 
-            Dim reportsHaveResults = (From row In DataSet1.RaceResults Where row.UnionName = OrganisationComboBox.Text _
+            Dim rankedResults = (From row In DataSet1.RaceResults Where row.UnionName = OrganisationComboBox.Text _
                                       Select row Order By row.Velocity Descending)
 
             'race results get
 
-            If reportsHaveResults.Count = 0 Then
+            If rankedResults.Count = 0 Then
                 MsgBox("No Results For Selection4", MsgBoxStyle.Information)
                 Exit Sub
             End If
@@ -372,13 +372,13 @@ Partial Public Class RaceResults
                 TotalBirds = TotalBirds + (From row1 In DataSet1.Participants Where row1.ClubName = row And row1.UnionName = OrganisationComboBox.Text Select row1.Birds).Sum
             Next
 
-            NoOfPlaces = reportsHaveResults.Count
+            NoOfPlaces = rankedResults.Count
 
             If Val(PlacesToPrintTextBox.Text) <> 0 Then NoOfPlaces = Val(PlacesToPrintTextBox.Text)
 
-            reportsHaveResults.CopyToDataTable(DataSet1.TempRaceResultsNoBoard, LoadOption.PreserveChanges)
+            rankedResults.CopyToDataTable(DataSet1.TempRaceResultsNoBoard, LoadOption.PreserveChanges)
 
-            Velocity = reportsHaveResults.First.Velocity
+            Velocity = rankedResults.First.Velocity
 
             Dim position As Integer = 0
 
@@ -494,10 +494,10 @@ Partial Public Class RaceResults
         If CombineRadioButton.Checked = True And LeagueRadioButton.Checked = False Then
 
             ' This branch ignores NoBoardLofts and builds no below-board list.
-            Dim reportsHaveResults = (From row In DataSet1.RaceResults Where row.UnionName = OrganisationComboBox.Text _
+            Dim rankedResults = (From row In DataSet1.RaceResults Where row.UnionName = OrganisationComboBox.Text _
                        Select row Order By row.Velocity Descending)
 
-            If reportsHaveResults.Count = 0 Then
+            If rankedResults.Count = 0 Then
                 MsgBox("No Results For Selection5", MsgBoxStyle.Information)
                 Exit Sub
             End If
@@ -507,12 +507,12 @@ Partial Public Class RaceResults
                 TotalMembers = TotalMembers + (From row1 In DataSet1.Participants Where row1.ClubName = row And row1.UnionName = OrganisationComboBox.Text Select row1.Members).Sum
                 TotalBirds = TotalBirds + (From row1 In DataSet1.Participants Where row1.ClubName = row And row1.UnionName = OrganisationComboBox.Text Select row1.Birds).Sum
             Next
-            NoOfPlaces = reportsHaveResults.Count
+            NoOfPlaces = rankedResults.Count
 
             If Val(PlacesToPrintTextBox.Text) <> 0 Then NoOfPlaces = Val(PlacesToPrintTextBox.Text)
 
-            reportsHaveResults.Take(NoOfPlaces).CopyToDataTable(DataSet1.TempRaceResults, LoadOption.PreserveChanges)
-            Velocity = reportsHaveResults.First.Velocity
+            rankedResults.Take(NoOfPlaces).CopyToDataTable(DataSet1.TempRaceResults, LoadOption.PreserveChanges)
+            Velocity = rankedResults.First.Velocity
             Dim position As Integer = 0
 
             For Each row In DataSet1.TempRaceResults
@@ -557,19 +557,19 @@ Partial Public Class RaceResults
             ' alone.
             If LeagueRadioButton.Checked = True And UnionRadioButton.Checked = True Then
 
-                Dim reportsHaveResults = (From row In DataSet1.RaceResults Where row.Scheme = RaceScheme _
+                Dim rankedResults = (From row In DataSet1.RaceResults Where row.Scheme = RaceScheme _
                            Select row Order By row.Velocity Descending)
 
-                If reportsHaveResults.Count = 0 Then
+                If rankedResults.Count = 0 Then
                     MsgBox("No Results For Selection6", MsgBoxStyle.Information)
                     Exit Sub
                 End If
 
-                NoOfPlaces = reportsHaveResults.Count
+                NoOfPlaces = rankedResults.Count
 
                 If Val(PlacesToPrintTextBox.Text) <> 0 Then NoOfPlaces = Val(PlacesToPrintTextBox.Text)
-                reportsHaveResults.Take(NoOfPlaces).CopyToDataTable(DataSet1.TempRaceResults, LoadOption.PreserveChanges)
-                Velocity = reportsHaveResults.First.Velocity
+                rankedResults.Take(NoOfPlaces).CopyToDataTable(DataSet1.TempRaceResults, LoadOption.PreserveChanges)
+                Velocity = rankedResults.First.Velocity
                 Dim position As Integer = 0
 
                 For Each row In DataSet1.TempRaceResults
@@ -580,19 +580,19 @@ Partial Public Class RaceResults
 
             If LeagueRadioButton.Checked = True And FedRadioButton.Checked = True Then
 
-                Dim reportsHaveResults = (From row In DataSet1.RaceResults Where row.Scheme = RaceScheme _
+                Dim rankedResults = (From row In DataSet1.RaceResults Where row.Scheme = RaceScheme _
                            Select row Order By row.Velocity Descending)
 
-                If reportsHaveResults.Count = 0 Then
+                If rankedResults.Count = 0 Then
                     MsgBox("No Results For Selection6", MsgBoxStyle.Information)
                     Exit Sub
                 End If
 
-                NoOfPlaces = reportsHaveResults.Count
+                NoOfPlaces = rankedResults.Count
 
                 If Val(PlacesToPrintTextBox.Text) <> 0 Then NoOfPlaces = Val(PlacesToPrintTextBox.Text)
-                reportsHaveResults.Take(NoOfPlaces).CopyToDataTable(DataSet1.TempRaceResults, LoadOption.PreserveChanges)
-                Velocity = reportsHaveResults.First.Velocity
+                rankedResults.Take(NoOfPlaces).CopyToDataTable(DataSet1.TempRaceResults, LoadOption.PreserveChanges)
+                Velocity = rankedResults.First.Velocity
                 Dim position As Integer = 0
 
                 For Each row In DataSet1.TempRaceResults
@@ -604,19 +604,19 @@ Partial Public Class RaceResults
             'Combine race check
             If LeagueRadioButton.Checked = True And CombineRadioButton.Checked = True Then
 
-                Dim reportsHaveResults = (From row In DataSet1.RaceResults Where row.Scheme = RaceScheme _
+                Dim rankedResults = (From row In DataSet1.RaceResults Where row.Scheme = RaceScheme _
                            Select row Order By row.Velocity Descending)
 
-                If reportsHaveResults.Count = 0 Then
+                If rankedResults.Count = 0 Then
                     MsgBox("No Results For Selection6", MsgBoxStyle.Information)
                     Exit Sub
                 End If
 
-                NoOfPlaces = reportsHaveResults.Count
+                NoOfPlaces = rankedResults.Count
 
                 If Val(PlacesToPrintTextBox.Text) <> 0 Then NoOfPlaces = Val(PlacesToPrintTextBox.Text)
-                reportsHaveResults.Take(NoOfPlaces).CopyToDataTable(DataSet1.TempRaceResults, LoadOption.PreserveChanges)
-                Velocity = reportsHaveResults.First.Velocity
+                rankedResults.Take(NoOfPlaces).CopyToDataTable(DataSet1.TempRaceResults, LoadOption.PreserveChanges)
+                Velocity = rankedResults.First.Velocity
                 Dim position As Integer = 0
 
                 For Each row In DataSet1.TempRaceResults
@@ -629,19 +629,19 @@ Partial Public Class RaceResults
 
             If LeagueRadioButton.Checked = True And ClubRadioButton.Checked = True Then
 
-                Dim reportsHaveResults = (From row In DataSet1.RaceResults Where row.Scheme = RaceScheme _
+                Dim rankedResults = (From row In DataSet1.RaceResults Where row.Scheme = RaceScheme _
                            Select row Order By row.Velocity Descending)
 
-                If reportsHaveResults.Count = 0 Then
+                If rankedResults.Count = 0 Then
                     MsgBox("No Results For Selection6", MsgBoxStyle.Information)
                     Exit Sub
                 End If
 
-                NoOfPlaces = reportsHaveResults.Count
+                NoOfPlaces = rankedResults.Count
 
                 If Val(PlacesToPrintTextBox.Text) <> 0 Then NoOfPlaces = Val(PlacesToPrintTextBox.Text)
-                reportsHaveResults.Take(NoOfPlaces).CopyToDataTable(DataSet1.TempRaceResults, LoadOption.PreserveChanges)
-                Velocity = reportsHaveResults.First.Velocity
+                rankedResults.Take(NoOfPlaces).CopyToDataTable(DataSet1.TempRaceResults, LoadOption.PreserveChanges)
+                Velocity = rankedResults.First.Velocity
                 Dim position As Integer = 0
 
                 For Each row In DataSet1.TempRaceResults
@@ -772,10 +772,10 @@ Partial Public Class RaceResults
         If ClubRadioButton.Checked = True And LeagueRadioButton.Checked = False Then
 
 
-            Dim reportsHaveResults = (From row In DataSet1.RaceResults Where row.Club = OrganisationComboBox.Text _
+            Dim rankedResults = (From row In DataSet1.RaceResults Where row.Club = OrganisationComboBox.Text _
                                       Select row Order By row.Velocity Descending)
 
-            If reportsHaveResults.Count = 0 Then
+            If rankedResults.Count = 0 Then
                 MsgBox("No Results For Selection16", MsgBoxStyle.Information)
                 Exit Sub
             End If
@@ -785,14 +785,14 @@ Partial Public Class RaceResults
             TotalBirds = (From row In DataSet1.Participants Where row.ClubName = OrganisationComboBox.Text _
                              Select row.Birds).Sum
 
-            NoOfPlaces = reportsHaveResults.Count
+            NoOfPlaces = rankedResults.Count
 
             If Val(PlacesToPrintTextBox.Text) <> 0 Then NoOfPlaces = Val(PlacesToPrintTextBox.Text)
 
 
-            reportsHaveResults.Take(NoOfPlaces).CopyToDataTable(DataSet1.TempRaceResults, LoadOption.PreserveChanges)
+            rankedResults.Take(NoOfPlaces).CopyToDataTable(DataSet1.TempRaceResults, LoadOption.PreserveChanges)
 
-            Velocity = reportsHaveResults.First.Velocity
+            Velocity = rankedResults.First.Velocity
 
             ' Club reports never show club pools or specials, so they are blanked on the copied
             ' rows.
