@@ -1,8 +1,8 @@
-''' <summary>One test for each job in shared/jobs.md, run as a user runs it.</summary>
+''' <summary>One test for each job the program offers, run as a user runs it.</summary>
 Public Class JobTests
 
     <Fact>
-    Public Sub Job01_StartFillsEveryTable()
+    Public Sub StartFillsEveryTable()
         Using db = StandardDatabase()
             AddBird(db, "Smith", "Eagles", 1500)
             Using form = OpenRaceResults()
@@ -15,7 +15,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub Job02_NormalAndTruckResultsShowTheirBoxes()
+    Public Sub NormalAndTruckResultsShowTheirBoxes()
         Using db = StandardDatabase(), form = OpenRaceResults()
             form.RadioButton1.Checked = True
             Assert.Equal({True, False, True, True, True, True}, {form.GroupBox1.Visible, form.GroupBox6.Visible, form.GroupBox4.Visible, form.GroupBox2.Visible, form.GroupBox5.Visible, form.GroupBox7.Visible})
@@ -26,7 +26,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub Job03_PickingARaceResetsTheLevelAndRelabelsTheSpecials()
+    Public Sub PickingARaceResetsTheLevelAndRelabelsTheSpecials()
         Using db = StandardDatabase(), form = OpenRaceResults()
             Pick("Kimberley", form.UnionRadioButton, "Highveld Union")
             Assert.Equal({"Bloemfontein", "Kimberley"}, form.RaceNameListBox.Items.Cast(Of DataRowView)().Select(Function(r) r("RaceName")))
@@ -39,7 +39,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub Job04_EachLevelListsItsOrganisations()
+    Public Sub EachLevelListsItsOrganisations()
         Using db = StandardDatabase(), form = OpenRaceResults()
             Dim listed = Function(level As RadioButton) String.Join(",", Pick("Kimberley", level, Nothing).OrganisationComboBox.Items.Cast(Of String)())
             Assert.Equal("Highveld Union", listed(form.UnionRadioButton))
@@ -58,7 +58,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub Job05_DoNotUseSchemesClearsTheSchemeFromTheHeading()
+    Public Sub DoNotUseSchemesClearsTheSchemeFromTheHeading()
         Using db = StandardDatabase()
             AddBird(db, "Smith", "Eagles", 1500)
             Dim form = OpenRaceResults()
@@ -75,7 +75,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub Job06_LoftsNotMakingTheBoardSetsPlacesAndClearsOnLeaving()
+    Public Sub LoftsNotMakingTheBoardSetsPlacesAndClearsOnLeaving()
         Using db = StandardDatabase(), form = OpenRaceResults()
             Pick("Kimberley", form.UnionRadioButton, "Highveld Union")
             form.NoBoardLoftsCheckBox.Checked = True
@@ -90,7 +90,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub Job07a_UnionResultsOnTheBoard()
+    Public Sub UnionResultsOnTheBoard()
         Using db = StandardDatabase()
             AddBird(db, "Smith", "Eagles", 1400)
             AddBird(db, "Jones", "Hawks", 1500)
@@ -107,7 +107,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub Job07b_UnionWithLoftsNotMakingTheBoard()
+    Public Sub UnionWithLoftsNotMakingTheBoard()
         Using db = StandardDatabase()
             AddBird(db, "Smith", "Eagles", 1500)
             AddBird(db, "Jones", "Hawks", 1400)
@@ -126,7 +126,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub Job07c_DivisionResultsWithoutAndWithSchemes()
+    Public Sub DivisionResultsWithoutAndWithSchemes()
         Using db = StandardDatabase()
             AddBird(db, "Smith", "Eagles", 1400)
             AddBird(db, "Brown", "Doves", 1500)
@@ -145,7 +145,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub Job07d_SectionResultsWithoutAndWithSchemes()
+    Public Sub SectionResultsWithoutAndWithSchemes()
         Using db = StandardDatabase()
             AddBird(db, "Smith", "Eagles", 1500, "LeagueVelocity", 1000)
             AddBird(db, "Brown", "Doves", 1400, "LeagueVelocity", 1100)
@@ -164,7 +164,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub Job07e_SchemeResultsOfTheUnion()
+    Public Sub SchemeResultsOfTheUnion()
         Using db = StandardDatabase()
             AddBird(db, "Smith", "Eagles", 1400)
             AddBird(db, "Jones", "Hawks", 1500, "Variation", "YB")
@@ -180,7 +180,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub Job07f_SpecialsRankByTheirValue()
+    Public Sub SpecialsRankByTheirValue()
         Using db = StandardDatabase()
             AddBird(db, "Smith", "Eagles", 1500, "Special1", 5, "Special2", 1, "Special3", 7, "Special4", 2, "ClubSpecial", 9)
             AddBird(db, "Jones", "Hawks", 1400, "Special1", 8, "Special2", 3, "Special3", 4, "Special4", 6, "ClubSpecial", 1)
@@ -203,7 +203,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub Job07g_ClubResults()
+    Public Sub ClubResults()
         Using db = StandardDatabase()
             AddBird(db, "Smith", "Eagles", 1400)
             AddBird(db, "Green", "Eagles", 1500)
@@ -218,7 +218,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub Job07h_ClubChecklistWithTheOvernightTimes()
+    Public Sub ClubChecklistWithTheOvernightTimes()
         Using db = StandardDatabase()
             AddBird(db, "NoClock", "Eagles", 1200, "BirdClock", DBNull.Value)
             AddBird(db, "Early", "Eagles", 1300, "RaceName", "Bloemfontein", "BirdClock", "2024-04-27 11:00:00")
@@ -241,7 +241,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub Job07i_ClubResultsByScheme()
+    Public Sub ClubResultsByScheme()
         Using db = StandardDatabase()
             AddBird(db, "Smith", "Eagles", 1400)
             Using form = OpenRaceResults()
@@ -257,7 +257,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub Job07j_LandscapeReports()
+    Public Sub LandscapeReports()
         Using db = StandardDatabase()
             AddBird(db, "Smith", "Eagles", 1400)
             Using form = OpenRaceResults()
@@ -280,7 +280,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub Job08_TruckReportOfTheUnion()
+    Public Sub TruckReportOfTheUnion()
         Using db = StandardDatabase()
             AddBird(db, "Smith", "Eagles", 1400, "Scheme", "A")
             AddBird(db, "Jones", "Hawks", 1500, "Scheme", "A")
@@ -299,7 +299,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub Job09_MenuClosesTheForm()
+    Public Sub MenuClosesTheForm()
         Using db = StandardDatabase()
             Dim form = OpenRaceResults()
             form.Button1.PerformClick()
@@ -308,7 +308,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub Job10_SanpoRaceFile()
+    Public Sub SanpoRaceFile()
         Using db = StandardDatabase()
             For Each loft In {"L7", "L8"}
                 Insert(db, "SanpoData", "RECID", "1", "POSC", "2", "POSO", "3", "POSD", "4", "LOFTNO", loft, "NAME", "Smith", "CLUBABBR", "EAG", "DIVISIE", "N", "DISTANCE", "400.5",
@@ -338,7 +338,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub Job11_SunriseAndSunsetOfTheConfiguredPlace()
+    Public Sub SunriseAndSunsetOfTheConfiguredPlace()
         ' London on 21 June 2024, British Summer Time: the almanac gives sunrise 04:43 and sunset 21:21.
         Dim settings = Global.VelriRel.My.MySettings.Default
         settings.DarkHoursLocationLat = 51.5074D
@@ -355,7 +355,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub Job12_MemberScreenOpensWithItsFindImage()
+    Public Sub MemberScreenOpensWithItsFindImage()
         Using form As New Global.VelriRel.Johntemp()
             form.Show()
             Assert.True(form.Visible)
