@@ -71,8 +71,8 @@ Partial Public Class RaceResults
         'GET RACE INFORMATION To BE PUT ON REPORT
         Dim RP = From RaceProgramRow In DataSet1.RaceProgram _
                 Where RaceProgramRow.RaceName = Me.RaceNameListBox.Text
-        ' Comparing Count with Nothing is a test for 0, meaning the race has no RaceProgram row.
-        If RP.Count = Nothing Then
+        ' A Count of 0 means the race has no RaceProgram row.
+        If RP.Count = 0 Then
             MsgBox("No Results !", MsgBoxStyle.OkOnly)
             Exit Sub
         End If
@@ -1748,7 +1748,7 @@ Partial Public Class RaceResults
                 BirdsString = BirdsNo
             End If
 
-            ' REPORT NPRMAL AND LANDSCAPE FOR UNION AND FED
+            ' REPORT NORMAL AND LANDSCAPE FOR UNION AND FED
             If LandscapeCheckBox.Checked = False Then
                 ' SetDataSource hands over the whole DataSet1; which tables the report reads is
                 ' set in the report definition.

@@ -674,9 +674,9 @@ Partial Public Class RaceResults
             If LandscapeCheckBox.Checked = False Then
                 ClubRaceResultRprt.SetDataSource(DataSet1)
                 If ClubRadioButton.Checked = True Then
-                    Dim row1 = From row In DataSet1.Clubs Where row.ClubName = OrganisationComboBox.Text
+                    Dim clubRows = From row In DataSet1.Clubs Where row.ClubName = OrganisationComboBox.Text
                     ' First throws if the organisation text does not match a club in Clubs.
-                    ClubRaceResultRprt.DataDefinition.FormulaFields("OrgName").Text = "'" & (row1.First.ClubFullName & " - " & SchemeComboBox.Text).Replace("'", "''") & "'"
+                    ClubRaceResultRprt.DataDefinition.FormulaFields("OrgName").Text = "'" & (clubRows.First.ClubFullName & " - " & SchemeComboBox.Text).Replace("'", "''") & "'"
                 Else
                     ClubRaceResultRprt.DataDefinition.FormulaFields("OrgName").Text = "'" & OrganisationComboBox.Text.ToUpper.Replace("'", "''") & "'"
                 End If
@@ -693,8 +693,8 @@ Partial Public Class RaceResults
                 ClubRaceResultsRprtLandscape.SetDataSource(DataSet1)
 
                 If ClubRadioButton.Checked = True Then
-                    Dim row1 = From row In DataSet1.Clubs Where row.ClubName = OrganisationComboBox.Text
-                    ClubRaceResultsRprtLandscape.DataDefinition.FormulaFields("OrgName").Text = "'" & row1.First.ClubFullName.Replace("'", "''") & "'"
+                    Dim clubRows = From row In DataSet1.Clubs Where row.ClubName = OrganisationComboBox.Text
+                    ClubRaceResultsRprtLandscape.DataDefinition.FormulaFields("OrgName").Text = "'" & clubRows.First.ClubFullName.Replace("'", "''") & "'"
                 Else
                     ClubRaceResultsRprtLandscape.DataDefinition.FormulaFields("OrgName").Text = "'" & OrganisationComboBox.Text.ToUpper.Replace("'", "''") & "'"
                 End If
@@ -845,8 +845,8 @@ Partial Public Class RaceResults
                 If LandscapeCheckBox.Checked = False Then
                     ClubRaceResultRprt.SetDataSource(DataSet1)
                     If ClubRadioButton.Checked = True Then
-                        Dim row1 = From row In DataSet1.Clubs Where row.ClubName = OrganisationComboBox.Text
-                        ClubRaceResultRprt.DataDefinition.FormulaFields("OrgName").Text = "'" & row1.First.ClubFullName.Replace("'", "''") & "'"
+                        Dim clubRows = From row In DataSet1.Clubs Where row.ClubName = OrganisationComboBox.Text
+                        ClubRaceResultRprt.DataDefinition.FormulaFields("OrgName").Text = "'" & clubRows.First.ClubFullName.Replace("'", "''") & "'"
                     Else
                         ClubRaceResultRprt.DataDefinition.FormulaFields("OrgName").Text = "'" & OrganisationComboBox.Text.ToUpper.Replace("'", "''") & "'"
                     End If
@@ -862,8 +862,8 @@ Partial Public Class RaceResults
                     ClubRaceResultsRprtLandscape.SetDataSource(DataSet1)
 
                     If ClubRadioButton.Checked = True Then
-                        Dim row1 = From row In DataSet1.Clubs Where row.ClubName = OrganisationComboBox.Text
-                        ClubRaceResultsRprtLandscape.DataDefinition.FormulaFields("OrgName").Text = "'" & row1.First.ClubFullName.Replace("'", "''") & "'"
+                        Dim clubRows = From row In DataSet1.Clubs Where row.ClubName = OrganisationComboBox.Text
+                        ClubRaceResultsRprtLandscape.DataDefinition.FormulaFields("OrgName").Text = "'" & clubRows.First.ClubFullName.Replace("'", "''") & "'"
                     Else
                         ClubRaceResultsRprtLandscape.DataDefinition.FormulaFields("OrgName").Text = "'" & OrganisationComboBox.Text.ToUpper.Replace("'", "''") & "'"
                     End If

@@ -81,16 +81,16 @@ Partial Public Class RaceResults
         If Me.UnionRadioButton.Checked = True Then
             Me.NoBoardLoftsCheckBox.Visible = True
             Me.CheckListCheckBox.Visible = False
-            Dim drSelectUnionRows As EnumerableRowCollection(Of DataSet1.UnionInfoRow) = From rd As DataSet1.UnionInfoRow In Me.DataSet1.UnionInfo
+            Dim drSelectUnionRows As EnumerableRowCollection(Of DataSet1.UnionInfoRow) = From row As DataSet1.UnionInfoRow In Me.DataSet1.UnionInfo
             ' Clearing stops the names from a previously chosen level from mixing into this list.
             Me.OrganisationComboBox.Items.Clear()
-            Dim r As DataSet1.UnionInfoRow
-            For Each r In drSelectUnionRows
-                Me.OrganisationComboBox.Items.Add(r.UnionName)
+            Dim unionRow As DataSet1.UnionInfoRow
+            For Each unionRow In drSelectUnionRows
+                Me.OrganisationComboBox.Items.Add(unionRow.UnionName)
                 ' Text is reassigned on every pass, so the box ends up showing the last union row.
                 ' With no union rows the list is left empty and Text is unchanged.
-                Me.OrganisationComboBox.Text = r.UnionName
-            Next r
+                Me.OrganisationComboBox.Text = unionRow.UnionName
+            Next unionRow
             ' Every level handler hides and clears the special-name field, so the code shown never
             ' leaves it visible.
             Me.Label7.Visible = False
@@ -106,12 +106,12 @@ Partial Public Class RaceResults
 
     Private Sub ClubRadioButton_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ClubRadioButton.CheckedChanged
         If Me.ClubRadioButton.Checked = True Then
-            Dim drSelectClubRows As EnumerableRowCollection(Of DataSet1.ClubsRow) = From re As DataSet1.ClubsRow In Me.DataSet1.Clubs
+            Dim drSelectClubRows As EnumerableRowCollection(Of DataSet1.ClubsRow) = From row As DataSet1.ClubsRow In Me.DataSet1.Clubs
             Me.OrganisationComboBox.Items.Clear()
-            Dim q As DataSet1.ClubsRow
-            For Each q In drSelectClubRows
-                Me.OrganisationComboBox.Items.Add(q.ClubName)
-            Next q
+            Dim clubRow As DataSet1.ClubsRow
+            For Each clubRow In drSelectClubRows
+                Me.OrganisationComboBox.Items.Add(clubRow.ClubName)
+            Next clubRow
             Me.CheckListCheckBox.Visible = True
             Me.Label7.Visible = False
             Me.SpNameTextBox.Clear()
@@ -133,12 +133,12 @@ Partial Public Class RaceResults
     ''' </summary>
     Private Sub CombineRadioButton_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CombineRadioButton.CheckedChanged
         If Me.CombineRadioButton.Checked = True Then
-            Dim drSelectCombineRows As EnumerableRowCollection(Of DataSet1.CombinesRow) = From rf As DataSet1.CombinesRow In Me.DataSet1.Combines
+            Dim drSelectCombineRows As EnumerableRowCollection(Of DataSet1.CombinesRow) = From row As DataSet1.CombinesRow In Me.DataSet1.Combines
             Me.OrganisationComboBox.Items.Clear()
-            Dim s As DataSet1.CombinesRow
-            For Each s In drSelectCombineRows
-                Me.OrganisationComboBox.Items.Add(s.CombineName)
-            Next s
+            Dim combineRow As DataSet1.CombinesRow
+            For Each combineRow In drSelectCombineRows
+                Me.OrganisationComboBox.Items.Add(combineRow.CombineName)
+            Next combineRow
             Me.Label7.Visible = False
             Me.SpNameTextBox.Clear()
             Me.SpNameTextBox.Visible = False
